@@ -1,0 +1,12 @@
+Imports GARMEREX.CoursefindWeb
+Imports GARMEREXMiscUtilities
+Imports GARMEREXUserControls
+Imports System.ComponentModel
+Partial Public Class Scorecard
+    Inherits System.Windows.Forms.UserControl
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class
