@@ -126,7 +126,10 @@ Friend Class CData
 
         If File.Exists(szFile) Then
             Try
-                m_dsData = New DataSet
+                ' IgnoreSchema reads only into tables that exist, so the structure, with the
+                ' Holes table, is made before reading.
+                CreateDatasetStructure()
+                m_dsData.Tables.Add(DataTableHoles).Columns.Add(DataColumnHolesHoles, GetType(Integer))
                 Dim xrs As New XmlReaderSettings
                 ' A file containing a DTD throws here and takes the empty-data path in the
                 ' catch. No external resources are resolved.
@@ -265,7 +268,7 @@ Friend Class CData
 
     ''' <summary>
     ''' Once CreateDatasetStructure has run, these tables always exist. The Holes table is the
-    ''' exception, created only by the Holes setter.
+    ''' exception, created only by the Holes setter and by Load.
     ''' </summary>
     Public Function GroupA() As DataTable
         Return m_dsData.Tables(DataTableGroupA)
@@ -304,7 +307,7 @@ Friend Class CData
     End Enum
 
     ''' <summary>
-    ''' The Holes table is created on first set. When the table, column or row is missing, the
+    ''' The Holes table is created on first set or by Load. When the table, column or row is missing, the
     ''' getter reports 18 holes.
     ''' </summary>
     Public Property Holes() As HolesUsed

@@ -28,10 +28,12 @@ Imports System.Reflection
 
 	Public Shared Function Load() As CSettings
 
+		Dim objStore As IsolatedStorageFile = Nothing
+		Dim objFile As IsolatedStorageFileStream = Nothing
 		Try
 			' Open the Application data store.
-			Dim objStore As IsolatedStorageFile = IsolatedStorageFile.GetStore(IsolatedStorageScope.User Or IsolatedStorageScope.Domain Or IsolatedStorageScope.Assembly, Nothing, Nothing)
-			Dim objFile As New IsolatedStorageFileStream("CytaLio.dat", FileMode.Open, FileAccess.Read, objStore)
+			objStore = IsolatedStorageFile.GetStore(IsolatedStorageScope.User Or IsolatedStorageScope.Domain Or IsolatedStorageScope.Assembly, Nothing, Nothing)
+			objFile = New IsolatedStorageFileStream("CytaLio.dat", FileMode.Open, FileAccess.Read, objStore)
 			Dim objReader As New BinaryFormatter()
 			objReader.Binder = New CSettingsBinder()
 			Dim objHash As Hashtable = objReader.Deserialize(objFile)
@@ -54,8 +56,11 @@ Imports System.Reflection
 			End If
 		Catch ex As Exception
 			' Any failure, including a missing file or a rejected type, yields default settings
-			' rather than an error.
+			' rather than an error; the file and store are released on this path too.
 			Return New CSettings
+		Finally
+			If objFile IsNot Nothing Then objFile.Close()
+			If objStore IsNot Nothing Then objStore.Close()
 		End Try
 	End Function
 
@@ -64,15 +69,18 @@ Imports System.Reflection
 		' FileMode.Create replaces the whole file each time. No Try is used here, so storage
 		' errors reach the caller.
 		Dim objFile As New IsolatedStorageFileStream("CytaLio.dat", FileMode.Create, FileAccess.Write, objStore)
-		Dim objWriter As New BinaryFormatter()
-		Dim objHash As New Hashtable
-		Dim objFields() As FieldInfo = GetType(CSettings).GetFields()
-		For Each objField As FieldInfo In objFields
-			objHash.Add(objField.Name, objField.GetValue(Me))
-		Next
-		objWriter.Serialize(objFile, objHash)
-		objFile.Close()
-		objStore.Close()
+		Try
+			Dim objWriter As New BinaryFormatter()
+			Dim objHash As New Hashtable
+			Dim objFields() As FieldInfo = GetType(CSettings).GetFields()
+			For Each objField As FieldInfo In objFields
+				objHash.Add(objField.Name, objField.GetValue(Me))
+			Next
+			objWriter.Serialize(objFile, objHash)
+		Finally
+			objFile.Close()
+			objStore.Close()
+		End Try
 	End Sub
 
 #End Region

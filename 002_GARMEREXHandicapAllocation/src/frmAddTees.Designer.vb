@@ -124,7 +124,7 @@ Partial Class frmAddTees
         Me.sdData.ForeColorYards = System.Drawing.SystemColors.WindowText
         Me.sdData.ForeColorYardsLabel = System.Drawing.SystemColors.ControlText
         Me.sdData.ForeColorYardsTotals = System.Drawing.SystemColors.ControlText
-        Me.sdData.Gender = GARMEREX.CALSAVIA.Controls.ScorecardData.ScorecardGender.Men
+        Me.sdData.Gender = GARMEREX.CALSAVIA.Controls.ScorecardData.ScorecardGender.Male
         Me.sdData.Holes = GARMEREX.CALSAVIA.Controls.ScorecardData.ScorecardHoles.Holes18
         Me.sdData.Location = New System.Drawing.Point(4, 28)
         Me.sdData.Name = "sdData"

@@ -88,7 +88,7 @@ Partial Public Class frmImportGHP
                                 If mobjTee.Holes(0).Par > 0 AndAlso mobjTee.Rating18 > 0 Then
                                     mdecRating = mobjTee.Rating18
                                     mintSlope = mobjTee.Slope18
-                                    TeesAdd(mobjTee.TeeID, mobjTee.TeeName, mdecRating, mintSlope, GHPScorecard.Scorecard.DisplaySide.Side18)
+                                    TeesAdd(mobjTee.TeeID, mobjTee.TeeName, mdecRating, mintSlope, Scorecard.DisplaySide.Side18)
                                 End If
                             Else
                                 '** 9 holes
@@ -97,12 +97,12 @@ Partial Public Class frmImportGHP
                                     ' In 9-hole mode one tee can appear twice under the same
                                     ' TeeID. The display side tells the front and back entries
                                     ' apart.
-                                    TeesAdd(mobjTee.TeeID, String.Format("{0} - Front 9", mobjTee.TeeName), mobjTee.RatingFront9, mobjTee.SlopeFront9, GHPScorecard.Scorecard.DisplaySide.Front)
+                                    TeesAdd(mobjTee.TeeID, String.Format("{0} - Front 9", mobjTee.TeeName), mobjTee.RatingFront9, mobjTee.SlopeFront9, Scorecard.DisplaySide.Front)
                                 End If
 
                                 '** If a back-9 tee exists, add it
                                 If mobjTee.Holes.Length >= 10 AndAlso mobjTee.Holes(9).Par > 0 AndAlso mobjTee.RatingBack9 > 0 Then
-                                    TeesAdd(mobjTee.TeeID, String.Format("{0} - Back 9", mobjTee.TeeName), mobjTee.RatingBack9, mobjTee.SlopeBack9, GHPScorecard.Scorecard.DisplaySide.Back)
+                                    TeesAdd(mobjTee.TeeID, String.Format("{0} - Back 9", mobjTee.TeeName), mobjTee.RatingBack9, mobjTee.SlopeBack9, Scorecard.DisplaySide.Back)
                                 End If
                             End If
                         End If

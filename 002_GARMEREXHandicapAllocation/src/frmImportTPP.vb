@@ -144,7 +144,6 @@ Public Class frmImportTPP
     ''' anything. When no scores are stored the question is skipped and treated as No.
     ''' </summary>
     Protected Overrides Function ImportScoresAndTees() As Boolean
-        Dim objFrontBackLinking As frmFrontBackLinking
         Dim objRet As DialogResult
 
         If g_objData.ScoresCount > 0 Then

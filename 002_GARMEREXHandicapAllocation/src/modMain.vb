@@ -36,6 +36,48 @@ Module modMain
     Public Const gc_szSecurityPW As String = "<SECURITY_PASSWORD>"
 #End Region
 
+    ''' <summary>
+    ''' Named mutexes do not reach other processes under Mono, so a lock on a file in the temp
+    ''' folder keeps a second instance out there as well.
+    ''' </summary>
+    Private m_objInstanceLock As IO.FileStream
+
+    <STAThread()> Public Sub Main()
+        Dim bCreated As Boolean
+        g_objMutex = New Mutex(True, gc_szApplication, bCreated)
+        Try
+            m_objInstanceLock = New IO.FileStream(IO.Path.Combine(IO.Path.GetTempPath(), gc_szApplication & ".lock"), IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+            m_objInstanceLock.Lock(0, 1)
+        Catch ex As IO.IOException
+            bCreated = False
+        End Try
+        If Not bCreated Then
+            MessageBox.Show(String.Format("{0} is already running.", gc_szApplication), gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        Application.EnableVisualStyles()
+        g_szAppPath = Application.StartupPath
+        g_objError = New GARMEREXErrorHandler
+        g_objHelp = New CContextSensitiveHelp
+        AddHandler Application.ApplicationExit, AddressOf Application_Exit
+
+        Dim frmSplash As New frmGARMEREXSplash
+        frmSplash.Title = gc_szApplication
+        frmSplash.Message = "Loading..."
+        frmSplash.Show()
+        frmSplash.Refresh()
+        Dim frm As New frmMain
+        frmSplash.Close()
+        frmSplash.Dispose()
+
+        Application.Run(frm)
+
+        g_objMutex.ReleaseMutex()
+        g_objMutex.Close()
+        m_objInstanceLock.Close()
+    End Sub
+
     Private Sub Application_Exit(ByVal sender As Object, ByVal e As EventArgs)
         g_objError = Nothing
         g_objHelp = Nothing

@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports DataDynamics.ActiveReports
 Imports DataDynamics.ActiveReports.Document
-Imports CData = GHINCOMGHPInterface.clsGHPData
 
 ''' <summary>
 ''' Prints one row per score in g_objData.Scores for the current tee. g_objData must be filled
