@@ -1,15 +1,13 @@
 #!/usr/bin/env bash
-# Builds the program if needed, sets up what the stand-ins in stubs/ read, and starts the program.
+# Builds the program (incrementally), sets up what the stand-ins in stubs/ read, and starts the program.
 #   GHP_DATA  folder with GHP2005.xml / GHP2004.xml / GHP2003.xml (default: stubs/GHP/sample)
 #   TPP_DIR   folder of the Tournament Pairing Program stand-in and its TPP.db (default: stubs/TPP/bin)
 set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
 app="$root/002_GARMEREXHandicapAllocation/src/bin/Debug/net48"
 tpp="${TPP_DIR:-$root/stubs/TPP/bin}"
-if [ ! -f "$app/GARMEREXHandicapAllocation.exe" ] || [ ! -f "$tpp/TPP2004BusinessLayer.dll" ]; then
-  dotnet build "$root/002_GARMEREXHandicapAllocation/src/GARMEREXHandicapAllocation.vbproj" -nologo -v q -clp:ErrorsOnly
-  dotnet build "$root/stubs/TPP/TPP2004BusinessLayer/TPP2004BusinessLayer.vbproj" -nologo -v q -clp:ErrorsOnly -o "$tpp"
-fi
+dotnet build "$root/002_GARMEREXHandicapAllocation/src/GARMEREXHandicapAllocation.vbproj" -nologo -v q -clp:ErrorsOnly >/dev/null
+dotnet build "$root/stubs/TPP/TPP2004BusinessLayer/TPP2004BusinessLayer.vbproj" -nologo -v q -clp:ErrorsOnly -o "$tpp" >/dev/null
 if [ ! -f "$tpp/TPP.db" ]; then
   cat "$root/stubs/TPP/TPP.sql" "$root/stubs/TPP/sample.sql" | sqlite3 "$tpp/TPP.db"
 fi
