@@ -2,7 +2,7 @@
 # Builds everything and runs all tests under Mono on a display; ends with "N passed, N failed".
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build tests/GARMEREX.HandicapAllocation.Tests.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build tests/GARMEREX.HandicapAllocation.Tests.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
 if [ -z "${DISPLAY:-}" ]; then
   Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
   xvfb=$!
