@@ -7,7 +7,7 @@ root=$(cd "$(dirname "$0")" && pwd)
 app="$root/002_GARMEREXHandicapAllocation/src/bin/Debug/net48"
 tpp="${TPP_DIR:-$root/stubs/TPP/bin}"
 dotnet build "$root/002_GARMEREXHandicapAllocation/src/GARMEREXHandicapAllocation.vbproj" -nologo -v q -clp:"ErrorsOnly;NoSummary"
-dotnet build "$root/stubs/TPP/TPP2004BusinessLayer/TPP2004BusinessLayer.vbproj" -nologo -v q -clp:ErrorsOnly -o "$tpp" >/dev/null
+dotnet build "$root/stubs/TPP/TPP2004BusinessLayer/TPP2004BusinessLayer.vbproj" -nologo -v q -clp:"ErrorsOnly;NoSummary" -o "$tpp"
 if [ ! -f "$tpp/TPP.db" ]; then
   cat "$root/stubs/TPP/TPP.sql" "$root/stubs/TPP/sample.sql" | sqlite3 "$tpp/TPP.db"
 fi
