@@ -37,8 +37,8 @@ Module modMain
 #End Region
 
     ''' <summary>
-    ''' Named mutexes do not reach other processes under Mono, so a lock on a file in the temp
-    ''' folder keeps a second instance out there as well.
+    ''' Named mutexes do not reach other processes under Mono, so a lock on a file in the user's
+    ''' application data folder keeps a second instance of that user out there as well.
     ''' </summary>
     Private m_objInstanceLock As IO.FileStream
 
@@ -46,7 +46,7 @@ Module modMain
         Dim bCreated As Boolean
         g_objMutex = New Mutex(True, gc_szApplication, bCreated)
         Try
-            m_objInstanceLock = New IO.FileStream(IO.Path.Combine(IO.Path.GetTempPath(), gc_szApplication & ".lock"), IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+            m_objInstanceLock = New IO.FileStream(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData, Environment.SpecialFolderOption.Create), gc_szApplication & ".lock"), IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
             m_objInstanceLock.Lock(0, 1)
         Catch ex As IO.IOException
             bCreated = False

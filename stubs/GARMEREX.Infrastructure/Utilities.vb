@@ -37,6 +37,15 @@ Namespace GARMEREX.Infrastructure.Utilities
         End Sub
 
         ''' <summary>
+        ''' Windows raises HelpRequested on F1; Mono does not, so the base form does it here.
+        ''' </summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData <> Keys.F1 Then Return MyBase.ProcessCmdKey(msg, keyData)
+            OnHelpRequested(New HelpEventArgs(Control.MousePosition))
+            Return True
+        End Function
+
+        ''' <summary>
         ''' Lays the visible buttons of pnlButtons out left to right by TabIndex, 8 px apart at y = 4,
         ''' the row centred. Runs only once the panel is shown (Visible is False before that).
         ''' </summary>
