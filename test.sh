@@ -3,6 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/GARMEREX.HandicapAllocation.Tests.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
+dotnet build 001_GARMEREXCALSAVIAControls/example/ScorecardExample.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
 if [ -z "${DISPLAY:-}" ]; then
   Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
   xvfb=$!

@@ -729,6 +729,8 @@ End Property
                     e.Handled = False
             End Select
         End If
+        ' The text is X or a whole number, never a mix: an X, or a digit after an X, replaces it.
+        If Not e.Handled AndAlso e.KeyChar <> Convert.ToChar(Keys.Back) AndAlso (Not Char.IsDigit(e.KeyChar) OrElse CType(sender, Control).Text = mc_szX) Then CType(sender, Control).Text = Nothing
     End Sub
 
     ' Local function to determine autoadvance event, current events are the
