@@ -290,8 +290,8 @@ Public Class CTPPInterface
     End Structure
 
     ''' <summary>
-    ''' nCourseID is the TournamentCourseID from GetCourseList, not a course ID. nTournamentID must
-    ''' resolve to a tournament; only a missing course returns Nothing.
+    ''' nCourseID is the TournamentCourseID from GetCourseList, not a course ID. A missing tournament
+    ''' (none chosen) or course returns Nothing.
     ''' </summary>
     Public Function GetTeeList(ByVal nTournamentID As Integer, ByVal nCourseID As Integer) As TeeList()
 
@@ -299,6 +299,7 @@ Public Class CTPPInterface
 
         'grab the tournament, courses
         Dim objTournament As Object = TournamentObject(nTournamentID)
+        If objTournament Is Nothing Then Exit Function
         Dim objTournamentCourses As Object = HelperFunctions.CallObjectMethod(objTournament, objTournament.GetType, "Courses")
         Dim objTournamentCourse As Object = HelperFunctions.CallObjectMethod(objTournamentCourses, objTournamentCourses.GetType, "Find", nCourseID)
         If objTournamentCourse Is Nothing Then Exit Function
@@ -404,8 +405,19 @@ Public Class CTPPInterface
         Dim objTable As DataTable = CType(HelperFunctions.CallObjectMethod(Nothing, objType, "PopulateDataTable", sql.ToString), DataTable)
         ' Pivots to one row per round (ScoreID, CH, TeeID, Side) with one column per Hole value
         ' holding the score.
-        Return ADO.DataTableFunctions.CreatePivotTable(objTable, objTable.Columns("Hole"), _
+        Dim dt As DataTable = ADO.DataTableFunctions.CreatePivotTable(objTable, objTable.Columns("Hole"), _
             New DataColumn() {objTable.Columns("ScoreID"), objTable.Columns("CH"), objTable.Columns("TeeID"), objTable.Columns("Side")}, objTable.Columns("Score"))
+        ' In 18-hole mode only whole rounds (Side 0) are kept; then at most nCountMax rounds are
+        ' kept (0 keeps all).
+        If modMain.g_objData.Holes = CData.HolesUsed.Holes18 Then
+            For Each dr As DataRow In dt.Select("Side <> 0")
+                dt.Rows.Remove(dr)
+            Next
+        End If
+        Do While nCountMax > 0 AndAlso dt.Rows.Count > nCountMax
+            dt.Rows.RemoveAt(nCountMax)
+        Loop
+        Return dt
 
     End Function
 
@@ -495,7 +507,8 @@ Public Class CTPPInterface
 
                 'tees
                 If nCOurseHolesUsed = CData.HolesUsed.Holes18 Then
-                    .Append(" AND ")
+                    ' Only whole rounds count, as only they are imported.
+                    .Append(" AND Side = 0 AND ")
                     .Append(Me.GetScoresTeeSQL(objTeeID))
                 Else
                     ' These {0} and {1} are not filled here. The loop below formats the finished

@@ -265,13 +265,13 @@ Public Class frmImportTPP
                         Dim intScoreID As Integer
                         Dim intTeeID As Integer
                         For Each drScore In dt.Rows
-                            ' Score1 to Score18 go into indexes 0 to 17, and a null hole is stored
-                            ' as 0.
+                            ' Score1 to Score18 go into indexes 0 to 17; a null hole (an X) or a
+                            ' missing one (no hole 10-18 when only nines came back) is stored as blank.
                             Dim intScore(17) As Integer
                             For intLoop = 0 To 17
                                 strColumn = String.Format("Score{0}", intLoop + 1)
-                                If drScore.IsNull(strColumn) Then
-                                    intScore(intLoop) = 0
+                                If Not dt.Columns.Contains(strColumn) OrElse drScore.IsNull(strColumn) Then
+                                    intScore(intLoop) = CData.ScoreNull
                                 Else
                                     intScore(intLoop) = Convert.ToInt32(drScore.Item(strColumn))
                                 End If
