@@ -507,8 +507,7 @@ Public Class CTPPInterface
 
                 'tees
                 If nCOurseHolesUsed = CData.HolesUsed.Holes18 Then
-                    ' Only whole rounds count, as only they are imported.
-                    .Append(" AND Side = 0 AND ")
+                    .Append(" AND ")
                     .Append(Me.GetScoresTeeSQL(objTeeID))
                 Else
                     ' These {0} and {1} are not filled here. The loop below formats the finished
@@ -521,7 +520,8 @@ Public Class CTPPInterface
             Dim objType As Type = AssemblyGeneric.GetType(TPP2004Namespace_TPPDatabase)
             Dim nReturn As Integer = 0
             If nCOurseHolesUsed = CData.HolesUsed.Holes18 Then
-                nReturn = Convert.ToInt32(HelperFunctions.CallObjectMethod(Nothing, objType, "ExecuteScalar", sql.ToString, 0))
+                ' Only whole rounds count, as only they are imported: the rows GetScoresList keeps.
+                nReturn = GetScoresList(nTournamentID, objTeeID, dtBegin, dtEnd).Rows.Count
             Else
                 Dim nIndex As Integer, nSide As Scorecard.DisplaySide
                 For nIndex = 0 To objTeeID.Count - 1
