@@ -619,15 +619,15 @@ Friend Class CData
     End Sub
 
     ''' <summary>
-    ''' Matches an existing row by external ID only when the ID is positive. An ID of 0 or no
-    ''' match always adds a new row, so rows without an ID are never merged.
+    ''' Matches an existing row by external ID, positive or negative (the back half of a split
+    ''' round). An ID of 0 or no match always adds a new row, so rows without an ID are never merged.
     ''' </summary>
     Public Function ScoresAddOrEdit(ByVal nExternalID As Integer, ByVal nCH As Integer, ByVal nScores() As Integer) As DataRow
         If Scores() Is Nothing Then Exit Function
 
         Dim drs() As DataRow
         ' If several rows share the ID, only the first match is edited.
-        If nExternalID > 0 Then drs = Scores().Select(String.Format("{0} = {1}", DataColumnScoreExternalID, nExternalID))
+        If nExternalID <> 0 Then drs = Scores().Select(String.Format("{0} = {1}", DataColumnScoreExternalID, nExternalID))
 
         'Check if exists
         If Not drs Is Nothing AndAlso drs.Length > 0 Then

@@ -355,7 +355,8 @@ Public Class CGHPInterface
 							End If
 						End If
 					Else
-						bRemove = objTeeID.Exists(nTeeID, Scorecard.DisplaySide.Side18) = False
+						' In 18-hole mode only whole rounds on a selected tee are kept and counted.
+						bRemove = nSide <> Scorecard.DisplaySide.Side18 OrElse objTeeID.Exists(nTeeID, Scorecard.DisplaySide.Side18) = False
 						If Not bRemove Then
 							nCount += 1
 						End If
@@ -476,9 +477,8 @@ Public Class CGHPInterface
 				Dim dt As DataTable = GHP.Interfaces.ScoreInformation.ScoreList(m_objGHP2005, 0, 0, dtBegin, dtEnd, New Date, New Date, False, True)
 				Return Me.Scores2005RemoveNonMatching(dt, objTeeID, 0)
 			Case GHPType.GHP2004, GHPType.GHP2003
-				Dim vPlayerID() As Integer = {}
-				' EOGender is converted to its numeric value, 1 or 2.
-				Return Convert.ToInt32(m_objEO.EOObjectMethod("GetHBHCountForPlayers", New Object() {vPlayerID, objTeeID.TeeID, Convert.ToInt32(nGender), dtBegin, dtEnd}))
+				' Counted from the scores GetHBHScores imports, so sides are matched as they are there.
+				Return Me.Scores2005RemoveNonMatching(Me.GetHBHScores(objTeeID, nGender, dtBegin, dtEnd), objTeeID, 0)
 			Case Else
 		End Select
 	End Function
@@ -488,8 +488,8 @@ Public Class CGHPInterface
 				Dim dt As DataTable = GHP.Interfaces.ScoreInformation.ScoreList(m_objGHP2005, 0, 0, New Date, New Date, New Date, New Date, False, True)
 				Return Me.Scores2005RemoveNonMatching(dt, objTeeID, nCountMax)
 			Case GHPType.GHP2004, GHPType.GHP2003
-				Dim vPlayerID() As Integer = {}
-				Return Convert.ToInt32(m_objEO.EOObjectMethod("GetHBHCountForPlayers", New Object() {vPlayerID, objTeeID.TeeID, Convert.ToInt32(nGender), New Date, New Date}))
+				' Counted from the scores GetHBHScores imports, so nCountMax applies as it does there.
+				Return Me.Scores2005RemoveNonMatching(Me.GetHBHScores(objTeeID, nGender, nCountMax), objTeeID, nCountMax)
 			Case Else
 		End Select
 	End Function

@@ -36,7 +36,8 @@ Partial Public Class frmImportGHP
         ' Courses are listed only when the interface loaded. Otherwise the course list stays empty
         ' and LoadedOK returns False.
         If Not m_objGHP Is Nothing AndAlso m_objGHP.LoadedOK Then
-            m_objCourses = m_objGHP.CourseList(False)
+            ' CourseList gives Nothing when the handicap program holds no tees; that is an empty list.
+            m_objCourses = If(m_objGHP.CourseList(False), New GHPInterface.GHPCourseInformation() {})
             For Each mobjCourse In m_objCourses
                 CourseAdd(mobjCourse.FullName, mobjCourse.CourseID)
             Next
@@ -275,12 +276,13 @@ Partial Public Class frmImportGHP
                 '** Loop through the scores, adding them accordingly
                 If Not l_dt Is Nothing AndAlso l_dt.Rows.Count > 0 Then
                     For Each l_dr In l_dt.Rows
-                        ' A fresh 18-slot array is made for each row. A null hole score becomes 0.
+                        ' A fresh 18-slot array is made for each row. A null hole score becomes
+                        ' CData.ScoreNull, which CData stores as no score.
                         ReDim l_intScore(17)
                         For l_intIndex = 0 To 17
                             l_str = String.Format("Score{0}", l_intIndex + 1)
                             If l_dr.IsNull(l_str) Then
-                                l_intScore(l_intIndex) = 0
+                                l_intScore(l_intIndex) = CData.ScoreNull
                             Else
                                 l_intScore(l_intIndex) = Convert.ToInt32(l_dr.Item(l_str))
                             End If

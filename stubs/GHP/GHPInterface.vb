@@ -61,22 +61,15 @@ Namespace GARMEREX.Infrastructure.COM.GHPInterface
         End Sub
 
         ''' <summary>
-        ''' "GetHBHCountForPlayers" {Integer() player IDs, Integer() tee IDs (each empty = all), gender 1|2
-        ''' (the tee's), Date from, Date to (New Date = no bound)} returns the number of such scores.
-        ''' "GetHBHScoresForPlayers" {the same, Integer countMax} returns up to countMax (0 = all) of them,
-        ''' newest first, as Object(field, score) with the fields 0 ScoreID, 1 PlayerID, 2 DatePlayed,
-        ''' 3 DatePosted (the date played), 4 CourseID, 5 TeeID, 6-23 holes 1-18, 24 Slope, 25 IndexAtTime
-        ''' (999 = none). The holes of a nine not played are 0, a hole with no score is 999.
+        ''' "GetHBHScoresForPlayers" {Integer() player IDs, Integer() tee IDs (each empty = all), gender 1|2
+        ''' (the tee's), Date from, Date to (New Date = no bound), Integer countMax} returns up to countMax
+        ''' (0 = all) of such scores, newest first, as Object(field, score) with the fields 0 ScoreID,
+        ''' 1 PlayerID, 2 DatePlayed, 3 DatePosted (the date played), 4 CourseID, 5 TeeID, 6-23 holes 1-18,
+        ''' 24 Slope, 25 IndexAtTime (999 = none). The holes of a nine not played are 0, a hole with no score is 999.
         ''' </summary>
         Public Function EOObjectMethod(ByVal szMethod As String, ByVal vArgs() As Object) As Object
-            Dim nMax As Integer
-            Select Case szMethod
-                Case "GetHBHCountForPlayers"
-                Case "GetHBHScoresForPlayers"
-                    nMax = Convert.ToInt32(vArgs(5))
-                Case Else
-                    Throw New ArgumentException("Unknown method " & szMethod, "szMethod")
-            End Select
+            If szMethod <> "GetHBHScoresForPlayers" Then Throw New ArgumentException("Unknown method " & szMethod, "szMethod")
+            Dim nMax As Integer = Convert.ToInt32(vArgs(5))
             Dim vPlayers() As Integer = DirectCast(vArgs(0), Integer())
             Dim vTees() As Integer = DirectCast(vArgs(1), Integer())
             Dim nGender As Integer = Convert.ToInt32(vArgs(2))
@@ -92,7 +85,6 @@ Namespace GARMEREX.Infrastructure.COM.GHPInterface
                     If objScores.Count = nMax Then Exit For
                 End If
             Next
-            If szMethod = "GetHBHCountForPlayers" Then Return objScores.Count
 
             Dim vScores(25, objScores.Count - 1) As Object
             For n As Integer = 0 To objScores.Count - 1
