@@ -184,14 +184,16 @@ Public Class CCalculate
             nCompare = nCompare \ 2
             nIncrement = nIncrement \ 2
         End If
-        ' Each pass swaps this hole's allocation with the hole in the same nine whose value is
-        ' exactly nIncrement higher, and the loop runs until it exceeds nCompare. For example, on
-        ' 18 holes, hole 1 holding 1 takes 3 and then 5, and the holes that held 3 and 5 move down
-        ' one step each. Holes 10 and 18 hold even values, so 2 becomes 4 and then 6.
+        ' Each pass steps nTemp up by nIncrement and swaps this hole's allocation with the hole
+        ' inside the nine (not the other end hole, which would be pushed back down) holding nTemp,
+        ' until the hole exceeds nCompare. For example, on 18 holes, hole 1 holding 1 takes 3 and
+        ' then 5, and the holes that held 3 and 5 move down one step each; when hole 9 holds 3,
+        ' hole 1 goes straight to 5. Holes 10 and 18 hold even values, so 2 becomes 4 and then 6.
+        nTemp = hdDiff(nHole - 1).n17b2
         Do While hdDiff(nHole - 1).n17b2 <= nCompare
-            For iIndex = nStartRowNumber To nEndRowNumber
-                If (hdDiff(iIndex).n17b2 - nIncrement) = hdDiff(nHole - 1).n17b2 Then
-                    nTemp = hdDiff(iIndex).n17b2
+            nTemp += nIncrement
+            For iIndex = nStartRowNumber + 1 To nEndRowNumber - 1
+                If hdDiff(iIndex).n17b2 = nTemp Then
                     hdDiff(iIndex).n17b2 = hdDiff(nHole - 1).n17b2
                     hdDiff(nHole - 1).n17b2 = nTemp
                     Exit For

@@ -136,7 +136,7 @@
         Me.cmdSetupLow.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdSetupLow.Location = New System.Drawing.Point(312, 20)
         Me.cmdSetupLow.Name = "cmdSetupLow"
-        Me.cmdSetupLow.Size = New System.Drawing.Size(64, 20)
+        Me.cmdSetupLow.Size = New System.Drawing.Size(64, 22)
         Me.cmdSetupLow.TabIndex = 2
         Me.cmdSetupLow.Text = "Setup..."
         '
@@ -226,7 +226,7 @@
         Me.cmdSetupHigh.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdSetupHigh.Location = New System.Drawing.Point(312, 20)
         Me.cmdSetupHigh.Name = "cmdSetupHigh"
-        Me.cmdSetupHigh.Size = New System.Drawing.Size(64, 20)
+        Me.cmdSetupHigh.Size = New System.Drawing.Size(64, 22)
         Me.cmdSetupHigh.TabIndex = 2
         Me.cmdSetupHigh.Text = "Setup..."
         '

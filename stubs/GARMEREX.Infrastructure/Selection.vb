@@ -319,8 +319,9 @@ Namespace GARMEREX.Infrastructure.Controls.Grid
             SizeColumns()
         End Sub
 
-        Protected Overrides Sub OnResize(ByVal e As EventArgs)
-            MyBase.OnResize(e)
+        ' On layout, not on resize: a form's scaling resizes this control before its parts.
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
             LayoutParts()
         End Sub
 

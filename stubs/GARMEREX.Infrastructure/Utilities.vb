@@ -36,6 +36,14 @@ Namespace GARMEREX.Infrastructure.Utilities
             AddHandler VisibleChanged, AddressOf FormSizeChanged
         End Sub
 
+        ' Mono sizes a titled form without a control box as if it had no caption, then gives it one,
+        ' so the client area would lose the caption's height: keep the designed client height.
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            Dim nHeight As Integer = ClientSize.Height
+            MyBase.OnHandleCreated(e)
+            ClientSize = New Size(ClientSize.Width, nHeight)
+        End Sub
+
         ''' <summary>
         ''' Lays the visible buttons of pnlButtons out left to right by TabIndex, 8 px apart at y = 4,
         ''' the row centred. Runs only once the panel is shown (Visible is False before that).
