@@ -61,8 +61,6 @@ Partial Class frmGHPVersion
         'frmGHPVersion
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        ' The title comes before ClientSize so that Mono counts the caption in the window height.
-        Me.Text = "Select GHP Version"
         Me.ClientSize = New System.Drawing.Size(292, 68)
         Me.ControlBox = False
         Me.Controls.Add(Me.cboVersion)
@@ -70,6 +68,7 @@ Partial Class frmGHPVersion
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmGHPVersion"
+        Me.Text = "Select GHP Version"
         Me.Controls.SetChildIndex(Me.cboVersion, 0)
         Me.Controls.SetChildIndex(Me.pnlButtons, 0)
         Me.ResumeLayout(False)
