@@ -336,8 +336,8 @@ Public Class Scorecard
             Dim nIndex As Integer
             Dim szScore As String
             Dim dblScore As Double
-            ' Only the displayed nine or eighteen boxes are read. An empty box or an X fails the
-            ' parse and reads back as 0, not as mc_nNoScore.
+            ' Only the displayed nine or eighteen boxes are read. An empty box reads back as 0 and
+            ' an X as mc_nXScore, which equals CData.ScoreNull (no score).
             Select Case m_nSide
             Case DisplaySide.Front, DisplaySide.Back
                 nLast = 9
@@ -352,6 +352,8 @@ Public Class Scorecard
                 If szScore IsNot Nothing AndAlso szScore.Length > 0 AndAlso Double.TryParse(szScore, Globalization.NumberStyles.Integer, _
                         Globalization.CultureInfo.CurrentCulture, dblScore) = True Then
                     nScores(nIndex) = Convert.ToInt32(dblScore)
+                ElseIf String.Compare(szScore, mc_szX, True) = 0 Then
+                    nScores(nIndex) = mc_nXScore
                 Else
                     nScores(nIndex) = 0
                 End If
@@ -528,7 +530,10 @@ Public Class Scorecard
         bNoScore = False
         If txtGross.Text Is Nothing OrElse txtGross.Text.Length = 0 Then
             nGross = 0
-        ElseIf String.Compare(txtGross.Text, mc_szX, True) = 0 Then
+        ElseIf txtGross.Text.ToUpper().Contains(mc_szX) Then
+            ' An X typed or pasted beside a digit ("1X") leaves the X alone, so the box never holds
+            ' a mix; setting the text runs this handler again for the X.
+            If txtGross.Text.Length > 1 Then txtGross.Text = mc_szX : Return
             bNoScore = True
             nGross = -1
         Else

@@ -112,7 +112,7 @@ Public Class frmAddScores
             scCard.Yards = nYards
             ' Left Nothing when there is no tee data, and AddScores then treats every hole as par
             ' 4.
-            m_nPars = nPars
+            If g_objData.TeeHoles().Rows.Count > 0 Then m_nPars = nPars
         End If
         SetWaitCursor(False)
 
@@ -451,6 +451,7 @@ Public Class frmAddScores
                 SetWaitCursor(True)
 
                 g_objData.ScoresClear()
+                g_objData.Update()
 
                 grdScore.Rows.Count = grdScore.Rows.Fixed
                 ' Called because the grid now has only the header row, so Delete Selected must

@@ -88,7 +88,7 @@ Public Class frmAddTees
 	Private Sub EnableOK()
 		Dim bEnable As Boolean = Not StringEmpty(txtName.Text)
 
-		If bEnable Then bEnable = sdData.CardCompletedPar
+		If bEnable Then bEnable = sdData.CardCompletedPar AndAlso Not ArrayEmpty(sdData.Par)
 		' Yards and HCP may be left wholly blank (no value above 0), but once any is entered the
 		' whole row must be complete. Par must always be complete.
 		If bEnable Then bEnable = (sdData.CardCompletedYards OrElse ArrayEmpty(sdData.Yards))
@@ -174,6 +174,12 @@ Public Class frmAddTees
 		End If
 	End Sub
 
+
+	Private Sub cboGender_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboGender.SelectedIndexChanged
+		' ScorecardData suggests par from yards by gender; this runs when SetupForm fills and sets
+		' the combo as well as on every change.
+		sdData.Gender = CType(GetGender(), ScorecardData.ScorecardGender)
+	End Sub
 
 	Private Sub txtName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtName.TextChanged
 		EnableOK()
