@@ -78,7 +78,7 @@ Public Class DataEntryTests
         tmr.Start()
     End Sub
 
-    ''' <summary>Raises the KeyPress of Enter on a text box, as the keyboard does.</summary>
+    ''' <summary>Raises a key's KeyPress on a text box, as the keyboard does; bHandled tells if it was refused.</summary>
     Private Shared Sub PressKey(ByVal txt As TextBox, ByVal chr As Char, Optional ByRef bHandled As Boolean = False)
         Dim e As New KeyPressEventArgs(chr)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(txt, New Object() {e})
