@@ -137,6 +137,9 @@ Module modMain
                 rectScreen = Screen.PrimaryScreen.WorkingArea
                 .Location = New Point(rectScreen.Left, rectScreen.Top)
                 .Size = New Size(rectScreen.Width, rectScreen.Height)
+                ' Mono scales a form by its font when it loads (AutoScaleBaseSize), which would
+                ' push this size past the screen and the toolbar's Export button off it.
+                .AutoScale = False
 
             End With
 

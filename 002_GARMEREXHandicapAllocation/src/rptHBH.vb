@@ -212,7 +212,7 @@ Public Class rptHBH
             Dim sz As String = String.Format("Hole{0}", i)
             ' A missing hole prints "X" and marks its nine as incomplete, so that nine's subtotal
             ' is left blank.
-            If (objRow.IsNull(i)) Then
+            If (objRow.IsNull(sz)) Then
                 Fields(i.ToString).Value = "X"
                 If (i <= 9) Then
                     bIsBkNineEmpty = True

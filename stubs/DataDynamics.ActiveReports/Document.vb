@@ -44,7 +44,7 @@ Namespace DataDynamics.ActiveReports.Document
         Public Sub Draw(ByVal g As Graphics, ByVal sngZoom As Single)
             Dim k As Single = 96 * sngZoom
             g.FillRectangle(Brushes.White, 0, 0, Width * k, Height * k)
-            g.DrawRectangle(Pens.DimGray, 0, 0, Width * k, Height * k)
+            g.DrawRectangle(Pens.DimGray, 0, 0, Width * k - 1, Height * k - 1)
             Using objFormat As New StringFormat(StringFormatFlags.NoWrap Or StringFormatFlags.NoClip)
                 For Each objItem As PageItem In Items
                     If objItem.IsLine Then
