@@ -46,7 +46,7 @@ Module modMain
         Dim bCreated As Boolean
         g_objMutex = New Mutex(True, gc_szApplication, bCreated)
         Try
-            m_objInstanceLock = New IO.FileStream(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData, Environment.SpecialFolderOption.Create), gc_szApplication & ".lock"), IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+            m_objInstanceLock = New IO.FileStream(IO.Path.Combine(IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)).FullName, gc_szApplication & ".lock"), IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
             m_objInstanceLock.Lock(0, 1)
         Catch ex As IO.IOException
             bCreated = False
