@@ -4,16 +4,16 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/GARMEREX.HandicapAllocation.Tests.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
 dotnet build 001_GARMEREXCALSAVIAControls/example/ScorecardExample.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
-if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
-  xvfb=$!
-  trap 'kill $xvfb 2>/dev/null || true' EXIT
-  export DISPLAY=:99
-  sleep 1
-fi
+# The tests always run on their own Xvfb: a window manager on a desktop display changes how the
+# dialogs the tests answer behave.
 work=$(mktemp -d)
-export XDG_CONFIG_HOME="$work/config" MONO_REGISTRY_PATH="$work/registry" MONO_IOMAP=all
+Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$work/display" >/dev/null 2>&1 &
+xvfb=$!
+trap 'kill $xvfb 2>/dev/null || true' EXIT
+for i in $(seq 50); do [ -s "$work/display" ] && break; sleep 0.1; done
+export DISPLAY=":$(cat "$work/display")"
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+export HOME="$work/home" XDG_CONFIG_HOME="$work/config" MONO_REGISTRY_PATH="$work/registry" MONO_IOMAP=all
 rc=0
 mono "$packages/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe" \
   tests/bin/Debug/net48/GARMEREX.HandicapAllocation.Tests.dll -noshadow -xml "$work/results.xml" || rc=$?
