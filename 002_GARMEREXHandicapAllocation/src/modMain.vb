@@ -63,10 +63,10 @@ Module modMain
         AddHandler Application.ApplicationExit, AddressOf Application_Exit
 
         Dim frmSplash As New frmGARMEREXSplash
-        frmSplash.Title = gc_szApplication
+        frmSplash.Title = "Handicap Allocation Utility"
         frmSplash.Message = "Loading..."
         frmSplash.Show()
-        frmSplash.Refresh()
+        Application.DoEvents()
         Dim frm As New frmMain
         frmSplash.Close()
         frmSplash.Dispose()
