@@ -311,7 +311,7 @@ Partial Class frmMain
         Me.cmdFile.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdFile.Location = New System.Drawing.Point(428, 20)
         Me.cmdFile.Name = "cmdFile"
-        Me.cmdFile.Size = New System.Drawing.Size(24, 20)
+        Me.cmdFile.Size = New System.Drawing.Size(24, 22)
         Me.cmdFile.TabIndex = 1
         Me.cmdFile.Text = "..."
         '
