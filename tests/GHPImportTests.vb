@@ -49,15 +49,6 @@ Public Class GHPImportTests
         Return CGHPInterface.Load()
     End Function
 
-    ''' <summary>Tee/side pairs from keys like the grid's, e.g. "1-1,2-2".</summary>
-    Private Shared Function Tees(ByVal szKeys As String) As TeesSelected
-        Dim objTees As New TeesSelected
-        For Each szKey As String In szKeys.Split(","c)
-            objTees.Add(CInt(szKey.Split("-"c)(0)), CType(CInt(szKey.Split("-"c)(1)), Scorecard.DisplaySide))
-        Next
-        Return objTees
-    End Function
-
     Private Shared Function IDs(ByVal dt As DataTable, ByVal szColumn As String) As String
         Return String.Join(",", dt.Rows.Cast(Of DataRow)().Select(Function(dr) CInt(dr(szColumn))).OrderBy(Function(n) n))
     End Function

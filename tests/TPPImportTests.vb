@@ -51,15 +51,6 @@ INSERT INTO TournamentPlayerRoundHole SELECT ID, H, CAST(substr(Scores, H, 1) AS
         Return CTPPInterface.CreateInstance()
     End Function
 
-    ''' <summary>Tee/side pairs from keys like the grid's, e.g. "1-1,2-2".</summary>
-    Private Shared Function Tees(ByVal szKeys As String) As TeesSelected
-        Dim objTees As New TeesSelected
-        For Each szKey As String In szKeys.Split(","c)
-            objTees.Add(CInt(szKey.Split("-"c)(0)), CType(CInt(szKey.Split("-"c)(1)), Scorecard.DisplaySide))
-        Next
-        Return objTees
-    End Function
-
     Private Shared Sub ClickOK(ByVal frm As Form)
         Dim objButtons = New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(frm).OfType(Of Button)()
         objButtons.First(Function(cmd) cmd.Text = "OK").PerformClick()

@@ -72,4 +72,13 @@ Friend Module TestSupport
         If objError IsNot Nothing Then Throw New Exception(objError.Message, objError)
     End Sub
 
+    ''' <summary>Tee/side pairs from keys like the import grid's, e.g. "1-1,2-2".</summary>
+    Public Function Tees(ByVal szKeys As String) As TeesSelected
+        Dim objTees As New TeesSelected
+        For Each szKey As String In szKeys.Split(","c)
+            objTees.Add(CInt(szKey.Split("-"c)(0)), CType(CInt(szKey.Split("-"c)(1)), Scorecard.DisplaySide))
+        Next
+        Return objTees
+    End Function
+
 End Module
