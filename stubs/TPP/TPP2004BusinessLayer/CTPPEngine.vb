@@ -23,8 +23,8 @@ Namespace GARMEREX.TPP.BusinessLayer
         Private m_objItems As New List(Of T)
         Private m_objKeys As New List(Of Integer)
 
-        Protected Sub Load(ByVal sql As String, ByVal szKey As String, ByVal objCreate As Func(Of DataRow, T))
-            For Each dr As DataRow In TPPDatabase.PopulateDataTable(sql).Rows
+        Protected Sub Load(ByVal sql As String, ByVal szKey As String, ByVal objCreate As Func(Of DataRow, T), ByVal ParamArray aValues() As Object)
+            For Each dr As DataRow In TPPDatabase.Query(sql, aValues).Rows
                 m_objKeys.Add(Convert.ToInt32(dr(szKey)))
                 m_objItems.Add(objCreate(dr))
             Next
@@ -100,8 +100,8 @@ Namespace GARMEREX.TPP.BusinessLayer
 
         Friend Sub New(ByVal nTournamentID As Integer)
             Load("SELECT TC.TournamentCourseID, C.CourseID, C.ClubName, C.CourseName FROM TournamentCourse TC " & _
-                "INNER JOIN Course C ON C.CourseID = TC.CourseID WHERE TC.TournamentID = " & nTournamentID & " ORDER BY TC.TournamentCourseID", _
-                "TournamentCourseID", Function(dr) New CTournamentCourse(dr))
+                "INNER JOIN Course C ON C.CourseID = TC.CourseID WHERE TC.TournamentID = @p0 ORDER BY TC.TournamentCourseID", _
+                "TournamentCourseID", Function(dr) New CTournamentCourse(dr), nTournamentID)
         End Sub
 
         Public Function Find(ByVal nTournamentCourseID As Integer) As CTournamentCourse
@@ -158,7 +158,7 @@ Namespace GARMEREX.TPP.BusinessLayer
         Inherits CItems(Of CCourseTee)
 
         Friend Sub New(ByVal nCourseID As Integer)
-            Load("SELECT * FROM CourseTee WHERE CourseID = " & nCourseID & " ORDER BY CourseTeeID", "CourseTeeID", Function(dr) New CCourseTee(dr))
+            Load("SELECT * FROM CourseTee WHERE CourseID = @p0 ORDER BY CourseTeeID", "CourseTeeID", Function(dr) New CCourseTee(dr), nCourseID)
         End Sub
     End Class
 
@@ -220,7 +220,7 @@ Namespace GARMEREX.TPP.BusinessLayer
         Inherits CItems(Of CCourseHole)
 
         Friend Sub New(ByVal nCourseTeeID As Integer)
-            Load("SELECT Hole, Length, Par, Handicap FROM CourseHole WHERE CourseTeeID = " & nCourseTeeID & " ORDER BY Hole", "Hole", Function(dr) New CCourseHole(dr))
+            Load("SELECT Hole, Length, Par, Handicap FROM CourseHole WHERE CourseTeeID = @p0 ORDER BY Hole", "Hole", Function(dr) New CCourseHole(dr), nCourseTeeID)
         End Sub
 
         Public Function Find(ByVal nHole As Short) As CCourseHole

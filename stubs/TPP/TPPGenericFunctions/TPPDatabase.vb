@@ -34,9 +34,17 @@ Namespace GARMEREX.TPP.Infrastructure
 
         ' Runs a query and returns its rows
         Public Shared Function PopulateDataTable(ByVal sql As String) As DataTable
+            Return Query(sql)
+        End Function
+
+        ' Runs a query whose values @p0, @p1, ... are given as parameters and returns its rows
+        Public Shared Function Query(ByVal sql As String, ByVal ParamArray aValues() As Object) As DataTable
             Dim dt As New DataTable
             Using cn As SqliteConnection = OpenConnection()
                 Using da As New SqliteDataAdapter(sql, cn)
+                    For n As Integer = 0 To aValues.Length - 1
+                        da.SelectCommand.Parameters.AddWithValue("@p" & n, aValues(n))
+                    Next
                     da.Fill(dt)
                 End Using
             End Using
