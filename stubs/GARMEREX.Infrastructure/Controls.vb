@@ -119,14 +119,6 @@ Namespace GARMEREX.Infrastructure.Controls
             Return If(li Is Nothing, Nothing, li.Key)
         End Function
 
-        ' The members in declaration order (GetFields keeps it; [Enum].GetNames sorts by value).
-        Friend Sub LoadFromEnum(ByVal items As IList, ByVal t As Type, ByVal bUseDescription As Boolean)
-            items.Clear()
-            For Each fi As FieldInfo In t.GetFields(BindingFlags.Public Or BindingFlags.Static)
-                items.Add(New GARMEREXListItem(If(bUseDescription, Utilities.General.FieldDescription(fi), fi.Name), fi.Name))
-            Next
-        End Sub
-
     End Module
 
     ''' <summary>A ComboBox of GARMEREXListItem; Value is the Key of the selected item.</summary>
@@ -149,7 +141,11 @@ Namespace GARMEREX.Infrastructure.Controls
 
         ''' <summary>Lists the enum's members (text: the Description when bUseDescription, else the name; key: the name) and selects the first.</summary>
         Public Sub LoadFromEnum(ByVal t As Type, ByVal bUseDescription As Boolean)
-            ListFunctions.LoadFromEnum(Items, t, bUseDescription)
+            ' The members in declaration order (GetFields keeps it; [Enum].GetNames sorts by value).
+            Items.Clear()
+            For Each fi As FieldInfo In t.GetFields(BindingFlags.Public Or BindingFlags.Static)
+                Items.Add(New GARMEREXListItem(If(bUseDescription, Utilities.General.FieldDescription(fi), fi.Name), fi.Name))
+            Next
             If Items.Count > 0 Then SelectedIndex = 0
         End Sub
 
@@ -196,16 +192,6 @@ Namespace GARMEREX.Infrastructure.Controls
 
         Public Sub AddItem(ByVal szText As String, ByVal szKey As String)
             Items.Add(New GARMEREXListItem(szText, szKey))
-        End Sub
-
-        Public Function FindItem(ByVal szKey As String) As Object
-            Dim n As Integer = FindIndex(Items, szKey)
-            Return If(n < 0, Nothing, Items(n))
-        End Function
-
-        Public Sub LoadFromEnum(ByVal t As Type, ByVal bUseDescription As Boolean)
-            ListFunctions.LoadFromEnum(Items, t, bUseDescription)
-            If Items.Count > 0 Then SelectedIndex = 0
         End Sub
 
         Public Property Value As String
