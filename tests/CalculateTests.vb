@@ -79,15 +79,6 @@ Public Class CalculateTests
             End Sub)
     End Sub
 
-    Private Shared Sub Click(ByVal ctlRoot As Control, ByVal szText As String)
-        Dim aControls As New List(Of Control) From {ctlRoot}
-        For n As Integer = 0 To Integer.MaxValue
-            If n >= aControls.Count Then Exit For
-            aControls.AddRange(aControls(n).Controls.Cast(Of Control)())
-        Next
-        aControls.OfType(Of Button)().First(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = szText).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub RegressionButtonCalculatesAndOpensTheResults()
         Dim szFile As String = NewDataFile()

@@ -45,12 +45,7 @@ Public Class DataEntryTests
 
     ''' <summary>The first control of type T below ctlParent whose Text is szText (any text when Nothing).</summary>
     Private Shared Function Find(Of T As Control)(ByVal ctlParent As Control, Optional ByVal szText As String = Nothing) As T
-        For Each ctl As Control In ctlParent.Controls
-            If TypeOf ctl Is T AndAlso (szText Is Nothing OrElse ctl.Text = szText) Then Return DirectCast(ctl, T)
-            Dim ctlFound As T = Find(Of T)(ctl, szText)
-            If ctlFound IsNot Nothing Then Return ctlFound
-        Next
-        Return Nothing
+        Return New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(ctlParent).OfType(Of T)().FirstOrDefault(Function(c) szText Is Nothing OrElse c.Text = szText)
     End Function
 
     ''' <summary>The text box named szName & nHole inside ctl (ScorecardData or Scorecard).</summary>

@@ -70,7 +70,7 @@ Public Class GHPImportTests
                                          nRows = frm.grdTee.Rows.Selected.Count
                                          frm.rbCount.Checked = True
                                          szShown = frm.lblScoreCount.Text
-                                         Call New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(frm).OfType(Of Button)().First(Function(cmd) cmd.Text = "OK").PerformClick()
+                                         Click(frm, "OK")
                                      End Sub
         AddHandler Application.Idle, onIdle
         Try

@@ -50,13 +50,7 @@ Public Class HA2002ImportTests
             Sub(sender, e)
                 nTicks += 1
                 Dim frm As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.Text = szTitle)
-                Dim aControls As New List(Of Control)
-                If frm IsNot Nothing Then aControls.Add(frm)
-                For n As Integer = 0 To Integer.MaxValue
-                    If n >= aControls.Count Then Exit For
-                    aControls.AddRange(aControls(n).Controls.Cast(Of Control)())
-                Next
-                If nTicks < 100 AndAlso (frm Is Nothing OrElse aControls.OfType(Of ListView)().Any(Function(l) l.Items.Count = 0)) Then Return
+                If nTicks < 100 AndAlso (frm Is Nothing OrElse New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(frm).OfType(Of ListView)().Any(Function(l) l.Items.Count = 0)) Then Return
                 tmr.Dispose()
                 If frm Is Nothing Then
                     For Each frmModal As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
@@ -65,7 +59,7 @@ Public Class HA2002ImportTests
                     Return
                 End If
                 If onShown IsNot Nothing Then onShown()
-                aControls.OfType(Of Button)().First(Function(c) c.Text.Replace("&", "") = szButton).PerformClick()
+                Click(frm, szButton)
             End Sub
         tmr.Start()
     End Sub

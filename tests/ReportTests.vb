@@ -37,10 +37,6 @@ Public Class ReportTests
         Return colLines
     End Function
 
-    Private Shared Function AllControls(ByVal ctl As Control) As IEnumerable(Of Control)
-        Return ctl.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
     Private Shared Function Card(ByVal nCH As Integer, ByVal ParamArray nHoles() As Integer) As Integer(,)
         Dim nCard(0, 18) As Integer
         nCard(0, 0) = nCH
@@ -136,13 +132,13 @@ Public Class ReportTests
             Sub(sender, e)
                 For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                     If Not frm.Visible OrElse TypeOf frm Is frmViewer Then Continue For
-                    Dim colCombos As ComboBox() = AllControls(frm).OfType(Of ComboBox)().ToArray()
+                    Dim colCombos As ComboBox() = New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(frm).OfType(Of ComboBox)().ToArray()
                     Dim cboType As ComboBox = colCombos.FirstOrDefault(Function(c) c.Items.Contains("Comma Delimited Files (*.csv)"))
                     If cboType IsNot Nothing AndAlso Not bSaved Then
                         bSaved = True
                         cboType.SelectedIndex = 6
                         colCombos.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = szFile
-                        AllControls(frm).OfType(Of Button)().First(Function(b) b.Text.Contains("Save")).PerformClick()
+                        Call New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(frm).OfType(Of Button)().First(Function(b) b.Text.Contains("Save")).PerformClick()
                     ElseIf frm.Text = gc_szApplication AndAlso bSaved Then
                         bMessage = True
                         frm.Close()
@@ -155,7 +151,7 @@ Public Class ReportTests
             RunWhenShown(Of frmViewer)(Sub() ShowReport(New rptHBH, "Hole By Hole Scores"),
                 Sub(frm)
                     colLines = Lines(frm.arViewer.Document)
-                    Dim objStrip As ToolStrip = AllControls(frm.arViewer).OfType(Of ToolStrip)().First()
+                    Dim objStrip As ToolStrip = New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(frm.arViewer).OfType(Of ToolStrip)().First()
                     objStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "&Export...").PerformClick()
                 End Sub)
         Finally

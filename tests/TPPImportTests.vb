@@ -51,11 +51,6 @@ INSERT INTO TournamentPlayerRoundHole SELECT ID, H, CAST(substr(Scores, H, 1) AS
         Return CTPPInterface.CreateInstance()
     End Function
 
-    Private Shared Sub ClickOK(ByVal frm As Form)
-        Dim objButtons = New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(frm).OfType(Of Button)()
-        objButtons.First(Function(cmd) cmd.Text = "OK").PerformClick()
-    End Sub
-
     <Theory>
     <InlineData(18, 0, 2, 134, "1,2,3", 1, 3)>
     <InlineData(9, 1, 4, 136, "-10,-9,-8,7,10", 7, 2)>
@@ -81,7 +76,7 @@ INSERT INTO TournamentPlayerRoundHole SELECT ID, H, CAST(substr(Scores, H, 1) AS
                                                  Continue For
                                              End If
                                              objDone.Add(frm)
-                                             ClickOK(frm)
+                                             Click(frm, "OK")
                                              Return
                                          Next
                                      End Sub

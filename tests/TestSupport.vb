@@ -81,4 +81,10 @@ Friend Module TestSupport
         Return objTees
     End Function
 
+    ''' <summary>Clicks the visible button with that caption (ignoring the access key's "&") on the control or inside it.</summary>
+    Public Sub Click(ByVal ctlRoot As Control, ByVal szText As String)
+        Dim objButtons = New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(ctlRoot).OfType(Of Button)()
+        objButtons.First(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = szText).PerformClick()
+    End Sub
+
 End Module
