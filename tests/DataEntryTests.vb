@@ -334,6 +334,11 @@ Public Class DataEntryTests
             Assert.Equal(New Object() {4.25D, -0.5D}, New Object() {dr("GroupA"), dr("Value")})
             Assert.True(dr.IsNull("GroupB"))
         End Using
+        ' A damaged file is read as empty and left as it is.
+        File.WriteAllText(szFile, szSaved.Substring(0, 300))
+        g_objData.Load(szFile)
+        Assert.Equal(0, g_objData.ScoresCount())
+        Assert.Equal(szSaved.Substring(0, 300), File.ReadAllText(szFile))
     End Sub
 
 #End Region
@@ -356,6 +361,12 @@ Public Class DataEntryTests
             Assert.False(sd.CardCompleted())
             sd.HCP = {9, 2, 3, 4, 5, 6, 7, 8, 1}
             Assert.True(sd.CardCompleted())
+            ' Boxes hidden for 9 holes keep 18-hole values, which take no part in the check.
+            sd.Holes = ScorecardData.ScorecardHoles.Holes18
+            sd.HCP = Enumerable.Range(1, 18).Reverse().ToArray()
+            sd.Holes = ScorecardData.ScorecardHoles.Holes9
+            sd.HCP = Enumerable.Range(1, 9).ToArray()
+            Assert.True(sd.CardCompletedHCP())
         End Using
     End Sub
 

@@ -111,6 +111,22 @@ Public Class GHPImportTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub F1WithoutAHelpObjectIsLeftUnhandled()
+        NewDataFile()
+        WriteData("2005")
+        g_objHelp = Nothing
+        Try
+            Using frm As New frmImportGHP
+                Dim e As New HelpEventArgs(Point.Empty)
+                GetType(Control).GetMethod("OnHelpRequested", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {e})
+                Assert.False(e.Handled)
+            End Using
+        Finally
+            g_objHelp = New CContextSensitiveHelp
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("2004", -1, CGHPInterface.GHPType.GHP2004)>
     <InlineData("2003", -1, CGHPInterface.GHPType.GHP2003)>

@@ -133,6 +133,7 @@ INSERT INTO TournamentPlayerRoundHole SELECT ID, H, CAST(substr(Scores, H, 1) AS
             Dim dr7 As DataRow = dt.Select("ScoreID = 7")(0), dr10 As DataRow = dt.Select("ScoreID = 10")(0)
             Assert.Equal({"7", "1", "1", "4", "", "4", ""}, {dr7("CH"), dr7("TeeID"), dr7("Side"), dr7("Score1"), dr7("Score2"), dr7("Score9"), dr7("Score10")}.Select(Function(o) o.ToString()))
             Assert.Equal({"0", "3", "4", "4"}, {dr10("Side"), dr10("Score1"), dr10("Score10"), dr10("Score18")}.Select(Function(o) o.ToString()))
+            Assert.Null(objTPP.GetScoresList(2, New TeesSelected))
         End Using
     End Sub
 

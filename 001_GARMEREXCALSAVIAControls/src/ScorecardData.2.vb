@@ -505,9 +505,9 @@ Partial Public Class ScorecardData
                 Dim alValues As New ArrayList
 
                 Dim txtCtl As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric
-                For Each txtCtl In m_txtHCP
-                    ' The row is full here, so only boxes beyond the hole count can be empty, and
-                    ' the scan stops there.
+                ' Only the first m_nHoles boxes are scanned: boxes hidden for 9 holes keep their text.
+                For x As Int32 = 0 To m_nHoles - 1
+                    txtCtl = m_txtHCP(x)
                     If txtCtl.Text Is Nothing OrElse txtCtl.Text.Length = 0 Then
                         Exit For
                     End If

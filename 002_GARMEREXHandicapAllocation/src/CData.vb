@@ -73,7 +73,7 @@ Friend Class CData
 #End Region
 
     ''' <summary>
-    ''' Loading also rewrites the file straight away, because Load ends with Update.
+    ''' Loading also rewrites a readable file straight away, because Load ends with Update.
     ''' </summary>
     Public Sub New(ByVal szFile As String)
         Load(szFile)
@@ -115,7 +115,7 @@ Friend Class CData
 
     ''' <summary>
     ''' Any failure while reading is swallowed. The DataSet is then rebuilt empty, and the
-    ''' Update call below overwrites the unreadable file with that empty content.
+    ''' unreadable file is left as it is rather than written over with that empty content.
     ''' </summary>
     Public Sub Load(ByVal szFile As String)
         If Not m_dsData Is Nothing Then m_dsData.Dispose()
@@ -140,6 +140,8 @@ Friend Class CData
                 End Using
             Catch ex As Exception
                 m_dsData = Nothing
+                CreateDatasetStructure()
+                Return
             End Try
         End If
 

@@ -130,6 +130,7 @@ Public Class CTPPInterface
                 ' Convert.ToString turns a missing value into an empty string, which fails the
                 ' length test below.
                 m_szTPP2004Path = Convert.ToString(objSubKey.GetValue(mc_szTPP2004DataPathInstall))
+                objSubKey.Close()
                 If Not m_szTPP2004Path Is Nothing AndAlso m_szTPP2004Path.Length > 0 Then
 
                     'verify first
@@ -362,13 +363,14 @@ Public Class CTPPInterface
 
     #Region " Public Methods -- Scores "
     ''' <summary>
-    ''' Returns Nothing when not loaded. Only rounds with a handicap index are read.
+    ''' Returns Nothing when not loaded or when no tees are selected. Only rounds with a handicap
+    ''' index are read.
     ''' </summary>
     Public Function GetScoresList(ByVal nTournamentID As Integer, ByVal objTeeID As TeesSelected, _
         Optional ByVal dtBegin As Date = #12:00:00 AM#, Optional ByVal dtEnd As Date = #12:00:00 AM#, _
         Optional ByVal nCountMax As Integer = 0) As DataTable
 
-        If Not m_bLoadedOK Then Return Nothing
+        If Not m_bLoadedOK OrElse objTeeID.Count = 0 Then Return Nothing
 
         'build the sql
         Dim sql As New StringBuilder

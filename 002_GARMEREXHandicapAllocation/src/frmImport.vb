@@ -404,7 +404,7 @@ Partial Public Class frmImport
     End Sub
 
     Private Sub frmMain_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
-        hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
+        If Not g_objHelp Is Nothing Then hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
         Application.DoEvents()
     End Sub
 

@@ -354,6 +354,7 @@ Public Class frmImportTPP
     ''' messages before loading continues.
     ''' </summary>
     Private Sub SetuptppConnection()
+        If Not Me.m_objTPP Is Nothing Then Me.m_objTPP.Dispose()
         Me.m_objTPP = New CTPPInterface
         Dim blnOK As Boolean
         Dim objDialog As New frmImportTPPTournaments(Me.m_objTPP)
