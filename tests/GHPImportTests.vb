@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text
 
 ''' <summary>
-''' Import from the GARMEREX Handicap Program (job 8): the stand-in reads GHP2005/2004/2003.xml from
+''' Import from the GARMEREX Handicap Program: the stand-in reads GHP2005/2004/2003.xml from
 ''' the folder in GHP_DATA, which each test writes.
 ''' </summary>
 Public Class GHPImportTests

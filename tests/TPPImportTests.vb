@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' Import from the Tournament Pairing Program (job 9): the stand-in's DLLs in the tests' folder read
+''' Import from the Tournament Pairing Program: the stand-in's DLLs in the tests' folder read
 ''' a TPP.db made here (once per run), and the registry value names that folder.
 ''' </summary>
 Public Class TPPImportTests

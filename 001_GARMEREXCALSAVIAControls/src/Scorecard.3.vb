@@ -1,6 +1,3 @@
-Imports GARMEREX.CoursefindWeb
-Imports GARMEREXMiscUtilities
-Imports GARMEREXUserControls
 Imports System.ComponentModel
 Partial Public Class Scorecard
     Inherits System.Windows.Forms.UserControl

@@ -1,8 +1,6 @@
 Option Explicit On 
 
 Imports GARMEREX
-Imports GARMEREX.CALSAVIA.Common
-Imports GARMEREX.Common
 
 
 

@@ -1,4 +1,3 @@
-Imports GARMEREX.CALSAVIA.Controls.Support
 Imports C1.Win.C1FlexGrid
 Imports System.Drawing.Drawing2D
 Imports System.ComponentModel

@@ -4,9 +4,6 @@ Imports System
 Imports System.Windows.Forms
 Imports GARMEREX.CALSAVIA
 Imports GARMEREX.CALSAVIA.Controls.ScorecardData
-Imports GARMEREX.Scorecards
-Imports GARMEREX.ScorecardCommon
-Imports GARMEREX.Common
 #End Region
 
 Partial Public Class ScorecardData

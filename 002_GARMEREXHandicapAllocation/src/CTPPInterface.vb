@@ -2,8 +2,6 @@ Imports System.ComponentModel
 Imports C1.Win.C1FlexGrid
 Imports System.Text
 
-Imports GARMEREXGridUserControls.CGHINUserGrids
-Imports GARMEREXUserControls.CGHINOKCancel
 Imports GARMEREX.Infrastructure
 
 ''' <summary>

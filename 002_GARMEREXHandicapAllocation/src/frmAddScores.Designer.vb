@@ -4,7 +4,6 @@ Option Explicit On
 Imports C1.Win.C1FlexGrid
 Imports System.ComponentModel
 Imports Microsoft.VisualBasic
-Imports GARMEREX.Infrastructure.Data
 Imports GARMEREX.Infrastructure.Utilities
 Imports GARMEREX.Infrastructure.Controls
 

@@ -3,7 +3,6 @@ Imports C1.Win.C1FlexGrid
 Imports GARMEREX.Infrastructure.FlexGrid
 Imports GARMEREX.Infrastructure.Utilities
 Imports GARMEREX.Infrastructure.Controls
-Imports GHPVendorInterface
 
 Partial Public Class frmImport
 

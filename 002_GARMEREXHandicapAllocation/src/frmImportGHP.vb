@@ -4,8 +4,6 @@ Option Strict On
 #End Region
 
 #Region "Imports"
-Imports GARMEREXFlexGridFunctions
-Imports GHPScorecard
 Imports GARMEREX.Infrastructure.COM
 #End Region
 

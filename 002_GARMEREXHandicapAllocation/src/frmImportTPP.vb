@@ -1,10 +1,4 @@
-Imports GHINADOUtilities
-Imports GARMEREXErrorHandling
 Imports System.Exception
-Imports GARMEREXMiscUtilities
-Imports GARMEREXUserControls
-Imports GARMEREXFlexGridFunctions
-Imports GARMEREXGridUserControls
 
 ''' <summary>
 ''' Import form that reads the courses, tees and scores of one tournament through CTPPInterface and

@@ -1,10 +1,3 @@
-Imports GARMEREXErrorHandling
-Imports GHINADOUtilities
-Imports GARMEREXFlexGridFunctions
-Imports GARMEREXGridUserControls
-Imports GARMEREXMiscUtilities
-Imports GARMEREXUserControls
-
 ''' <summary>
 ''' Modal picker listing the tournaments returned by the given CTPPInterface. After OK, the caller
 ''' reads the chosen record from Tournament.

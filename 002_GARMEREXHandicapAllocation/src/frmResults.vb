@@ -2,10 +2,8 @@ Option Strict On
 Option Explicit On
 
 Imports GARMEREX.Infrastructure.Utilities
-Imports GARMEREX.Infrastructure.System
 Imports GARMEREX.Infrastructure.FlexGrid
 Imports C1.Win.C1FlexGrid
-Imports GARMEREX.Infrastructure.ActiveReport
 
 Public Class frmResults
     ''' <summary>
