@@ -4,9 +4,9 @@
 #   TPP_DIR   folder of the Tournament Pairing Program stand-in and its TPP.db (default: stubs/TPP/bin)
 set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
-app="$root/002_GARMEREXHandicapAllocation/src/bin/Debug/net48"
+app="$root/GARMEREXHandicapAllocation/src/bin/Debug/net48"
 tpp="${TPP_DIR:-$root/stubs/TPP/bin}"
-dotnet build "$root/002_GARMEREXHandicapAllocation/src/GARMEREXHandicapAllocation.vbproj" -nologo -v q -clp:"ErrorsOnly;NoSummary"
+dotnet build "$root/GARMEREXHandicapAllocation/src/GARMEREXHandicapAllocation.vbproj" -nologo -v q -clp:"ErrorsOnly;NoSummary"
 dotnet build "$root/stubs/TPP/TPP2004BusinessLayer/TPP2004BusinessLayer.vbproj" -nologo -v q -clp:"ErrorsOnly;NoSummary" -o "$tpp"
 if [ ! -f "$tpp/TPP.db" ]; then
   cat "$root/stubs/TPP/TPP.sql" "$root/stubs/TPP/sample.sql" | sqlite3 "$tpp/TPP.db"

@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/GARMEREX.HandicapAllocation.Tests.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
-dotnet build 001_GARMEREXCALSAVIAControls/example/ScorecardExample.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
+dotnet build GARMEREXCALSAVIAControls/example/ScorecardExample.vbproj -nologo -v q -clp:"ErrorsOnly;NoSummary"
 # The tests always run on their own Xvfb: a window manager on a desktop display changes how the
 # dialogs the tests answer behave.
 work=$(mktemp -d)
