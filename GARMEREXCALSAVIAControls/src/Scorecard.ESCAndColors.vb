@@ -31,7 +31,7 @@ Partial Public Class Scorecard
     Dim nGross As Integer
     If txt.Text Is Nothing OrElse txt.Text.Length = 0 Then
       nGross = 0
-    ElseIf String.Compare(txt.Text, "X", True) = 0 Then
+    ElseIf String.Compare(txt.Text, mc_szX, True) = 0 Then
       bX = True
       ' X is kept as -1 so the colouring below leaves it black and the ESC call passes the large
       ' score instead.

@@ -12,7 +12,7 @@ Partial Public Class Scorecard
 #Region "Public Methods and Accessors"
 
     Public Sub PositionHoleCursor(ByVal nHole As Integer)
-        Dim nMode As Integer
+        Dim nHoles As Integer
 
         ' Determine how many holes are in this card
         Select Case m_nMode
@@ -20,14 +20,14 @@ Partial Public Class Scorecard
                , ScorecardModes.HorizontalNormal18, ScorecardModes.HorizontalLarge18
                 ' Only the four 18-hole modes accept holes 10 to 18. Every other mode stops at
                 ' 9.
-                nMode = 18
+                nHoles = 18
             Case Else
-                nMode = 9
+                nHoles = 9
         End Select
 
         ' If the hole number sent in is within the valid bounds focus on the control
         ' that represents that hole
-        If nHole >= 1 And nHole <= nMode Then
+        If nHole >= 1 And nHole <= nHoles Then
             m_txtGross(nHole - 1).Focus()
             ' This is called directly as well as through GotFocus, so the last hole is
             ' recorded even when Focus cannot take effect, for instance while the card is
@@ -93,7 +93,7 @@ Partial Public Class Scorecard
             If Not txt.Text Is Nothing AndAlso txt.Text.Length > 0 Then
 
                 ' check for the capital X on the card
-                If String.Compare(txt.Text, "X", True) = 0 Then
+                If String.Compare(txt.Text, mc_szX, True) = 0 Then
                     nVal = mc_nXScore
                 Else
                     ' The key filter admits only digits, backspace and X, so any text other
@@ -141,14 +141,14 @@ End Property
                , ScorecardModes.Normal9Front, ScorecardModes.Normal9Back
                 flOrigSize = Me.Font
                 objSizeLabel = New Size(mc_nWidthNormalLabel, mc_nHeightNormal)
-                objSizeHole = New Size(28, mc_nHeightNormal)
-                objSizeTotal = New Size(36, mc_nHeightNormal)
+                objSizeHole = New Size(mc_nWidthNormalHole, mc_nHeightNormal)
+                objSizeTotal = New Size(mc_nWidthNormalTotal, mc_nHeightNormal)
             Case Else
                 ' any mode not covered above will be handled as the vertical large mode
                 flOrigSize = New Font("Arial", 12, FontStyle.Regular)
-                objSizeLabel = New Size(mc_nWidthLargeLabel, 28)
-                objSizeHole = New Size(36, 28)
-                objSizeTotal = New Size(mc_nWidthLargeTotal, 28)
+                objSizeLabel = New Size(mc_nWidthLargeLabel, mc_nHeightLarge)
+                objSizeHole = New Size(mc_nWidthLargeHole, mc_nHeightLarge)
+                objSizeTotal = New Size(mc_nWidthLargeTotal, mc_nHeightLarge)
         End Select
 
         ' set the font of all the elements
@@ -603,7 +603,7 @@ End Property
                 If value(i) > 0 Then
                     Me.m_txtGross(i).Text = value(i).ToString()
                 Else
-                    Me.m_txtGross(i).Text = "X"
+                    Me.m_txtGross(i).Text = mc_szX
                 End If
             Else
                 Me.m_txtGross(i).Text = Nothing
@@ -646,13 +646,13 @@ End Property
     ' entry to allow back and forth score entry
     Private Sub HoleTrackerHandler(ByVal sender As Object, ByVal e As EventArgs)
         Dim sHole As String
-        Dim txtPar As GARMEREXTextbox
+        Dim txtGross As GARMEREXTextbox
 
         ' cast to a textbox
-        txtPar = CType(sender, GARMEREXTextbox)
+        txtGross = CType(sender, GARMEREXTextbox)
 
         ' track the last hole worked with
-        sHole = txtPar.Name.Substring(8)
+        sHole = txtGross.Name.Substring(8)
         ' This uses the same naming rule as the ESC loop: "txtGross7" gives 7. The number is
         ' the box index plus one, so on a back-nine card the first box reports 1 even though
         ' its label shows 10.
@@ -724,7 +724,7 @@ End Property
             Select Case e.KeyChar
                 ' Keys.Back converts to the backspace character, so deleting still works. A
                 ' lower-case x becomes X through the upper casing set in SetupControl.
-                Case Convert.ToChar(Keys.Back), "x"c, "X"c
+                Case Convert.ToChar(Keys.Back), mc_chrXLower, mc_chrXUpper
                     e.Handled = False
             End Select
         End If
@@ -745,7 +745,7 @@ End Property
         Dim bMove As Boolean
 
         Select Case e.KeyCode
-            Case Keys.Enter, Keys.Enter, Keys.Right
+            Case Keys.Enter, Keys.Right
                 ' Enter and Right move only when EnterAutoAdvance is set. Left, below, moves
                 ' regardless of the flag.
                 If Me.m_bEnterAutoAdvance Then
