@@ -75,16 +75,15 @@ Public Class CCalculate
 
 
         For nHole As Integer = 0 To (modMain.g_objData.Holes - 1)
-            Dim n As Integer = nHole
             ' TeeHoleGet is 1-based. When a hole has no row, or its Par or Yards is null, the
             ' field stays 0.
             Dim dr As DataRow = modMain.g_objData.TeeHoleGet(nHole + 1)
             If Not dr Is Nothing Then
-                If Not dr.IsNull("Par") Then
-                    hdDiff(n).nHolePar = Convert.ToInt32(dr("Par"))
+                If Not dr.IsNull(CData.DataColumnTeeHolePar) Then
+                    hdDiff(nHole).nHolePar = Convert.ToInt32(dr(CData.DataColumnTeeHolePar))
                 End If
-                If Not dr.IsNull("Yards") Then
-                    hdDiff(n).nHoleLength = Convert.ToInt32(dr("Yards"))
+                If Not dr.IsNull(CData.DataColumnTeeHoleYards) Then
+                    hdDiff(nHole).nHoleLength = Convert.ToInt32(dr(CData.DataColumnTeeHoleYards))
                 End If
             End If
 
@@ -103,7 +102,7 @@ Public Class CCalculate
 
         'Loop once through the holes to apply the rank
         Dim nHole As Integer
-        For nHole = 0 To CType(nHoles - 1, Integer)
+        For nHole = 0 To nHoles - 1
             hdDiff(nHole).nRank = nHole + 1
         Next
 
@@ -114,7 +113,7 @@ Public Class CCalculate
         ' Walking in difficulty order, front-nine holes take 1, 3, 5... and back-nine holes take
         ' 2, 4, 6.... For example, if the three hardest holes are 12, 4 and 15, they get 2, 1 and
         ' 4.
-        For nHole = 0 To CType(nHoles - 1, Integer)
+        For nHole = 0 To nHoles - 1
             If nHoles = CData.HolesUsed.Holes18 Then
                 If hdDiff(nHole).nHole >= 10 Then
                     nCountBack += 1
@@ -153,9 +152,8 @@ Public Class CCalculate
         g_objData.ResultsClear()
         Dim nHoles As CData.HolesUsed = g_objData.Holes
         Dim nHole As Integer
-        For nHole = 0 To CType(nHoles - 1, Integer)
-            Dim n As Integer = nHole
-            g_objData.ResultsAdd(hdDiff(n).nHole, hdDiff(n).dblA, hdDiff(n).dblB, hdDiff(n).dblDiff, hdDiff(n).nRank, hdDiff(n).nHDCP, hdDiff(n).n17b2)
+        For nHole = 0 To nHoles - 1
+            g_objData.ResultsAdd(hdDiff(nHole).nHole, hdDiff(nHole).dblA, hdDiff(nHole).dblB, hdDiff(nHole).dblDiff, hdDiff(nHole).nRank, hdDiff(nHole).nHDCP, hdDiff(nHole).n17b2)
         Next
         g_objData.Update()
     End Sub
@@ -217,24 +215,24 @@ Public Class CCalculate
             Dim dt As DataTable = g_objData.Scores
             For Each dr As DataRow In dt.Rows
 
-                For hHole As Integer = 0 To CType(nHoles - 1, Integer)
+                For iHole As Integer = 0 To nHoles - 1
                     Dim nCH As Integer
-                    Dim nHole As Integer
-                    Dim sHole As String = "Hole" & CStr(hHole + 1)
+                    Dim nScore As Integer
+                    Dim sHole As String = String.Format(CData.DataColumnScoreValue, iHole + 1)
                     ' A row without both a hole score and a CH is skipped for that hole only, so
                     ' lN can differ between holes.
                     If Not dr.IsNull(sHole) _
-                        AndAlso Not dr.IsNull("CH") Then
-                        nHole = Convert.ToInt32(dr.Item(sHole))
-                        nCH = Convert.ToInt32(dr.Item("CH"))
+                        AndAlso Not dr.IsNull(CData.DataColumnScoreCH) Then
+                        nScore = Convert.ToInt32(dr.Item(sHole))
+                        nCH = Convert.ToInt32(dr.Item(CData.DataColumnScoreCH))
 
                         'Calculate regression sums
-                        With rdCalc(hHole)
+                        With rdCalc(iHole)
                             .lN = .lN + 1
                             .lX = .lX + nCH
                             .lX2 = .lX2 + Convert.ToInt64(nCH ^ 2)
-                            .lXY = .lXY + (nCH * nHole)
-                            .lY = .lY + nHole
+                            .lXY = .lXY + (nCH * nScore)
+                            .lY = .lY + nScore
                         End With
                     End If
 
@@ -243,10 +241,10 @@ Public Class CCalculate
             Next
 
             'Calculate the differences
-            For hHole As Integer = 0 To CType(nHoles - 1, Integer)
-                hdDiff(hHole).nHole = hHole + 1
+            For iHole As Integer = 0 To nHoles - 1
+                hdDiff(iHole).nHole = iHole + 1
 
-                With rdCalc(hHole)
+                With rdCalc(iHole)
                     ' This is the least-squares slope of hole score against course handicap,
                     ' scaled by 100. For example, the pairs (CH 0, score 4) and (CH 10, score 6)
                     ' give (2*60 - 10*10) / (2*100 - 10^2) = 0.2, stored as 20.
@@ -254,9 +252,9 @@ Public Class CCalculate
                     ' The divisor is zero when a hole has no scores or all its scores share one
                     ' CH. Such a hole gets 9999 and so sorts as the hardest.
                     If lDiv = 0 Then
-                        hdDiff(hHole).dblDiff = 9999
+                        hdDiff(iHole).dblDiff = 9999
                     Else
-                        hdDiff(hHole).dblDiff = ((100 * ((.lN * .lXY) - (.lX * .lY))) / lDiv)
+                        hdDiff(iHole).dblDiff = ((100 * ((.lN * .lXY) - (.lX * .lY))) / lDiv)
                     End If
 
 
@@ -278,18 +276,18 @@ Public Class CCalculate
         ELDETIAGetCustomWhereClause = Nothing
 
         If Not dt Is Nothing Then
-            Dim sb_CH As New System.Text.StringBuilder
+            Dim sbCH As New StringBuilder
             For Each dr As DataRow In dt.Rows
-                Dim nCH As Integer = Convert.ToInt32(dr("CH"))
-                If sb_CH.Length > 0 Then
-                    sb_CH.Append(","c)
+                Dim nCH As Integer = Convert.ToInt32(dr(CData.DataColumnGroupCH))
+                If sbCH.Length > 0 Then
+                    sbCH.Append(","c)
                 End If
-                sb_CH.Append(nCH)
+                sbCH.Append(nCH)
             Next
-            If sb_CH.Length > 0 Then
+            If sbCH.Length > 0 Then
                 ELDETIAGetCustomWhereClause = String.Format("{0} IN ({1})", _
-                    "CH", _
-                    sb_CH.ToString)
+                    CData.DataColumnScoreCH, _
+                    sbCH.ToString)
             End If
         End If
         ' An empty or missing group yields a filter that matches nothing, instead of an empty
@@ -306,18 +304,18 @@ Public Class CCalculate
 
         Select Case nMethod
             Case CCalculate.ELDETIAManualLowMethod.Method25
-                Dim dv As New DataView(g_objData.Scores, String.Format("{0} IS NOT NULL", "CH"), "CH", DataViewRowState.CurrentRows)
+                Dim dv As New DataView(g_objData.Scores, String.Format("{0} IS NOT NULL", CData.DataColumnScoreCH), CData.DataColumnScoreCH, DataViewRowState.CurrentRows)
                 ' Rows are sorted by ascending CH, so the CH at index Count \ 4 is the cutoff.
                 ' With 10 players the third-lowest CH is used, and ties at that value are all
                 ' included.
                 Dim n25 As Integer = dv.Count \ 4
                 If n25 < dv.Count Then
-                    nLowHCP = Convert.ToInt32(dv(n25)("CH"))
+                    nLowHCP = Convert.ToInt32(dv(n25)(CData.DataColumnScoreCH))
                 Else
                     ' This is only reached when no row has a CH.
                     nLowHCP = 999
                 End If
-                sCondLow = String.Format("{0} <= {1}", "CH", nLowHCP)
+                sCondLow = String.Format("{0} <= {1}", CData.DataColumnScoreCH, nLowHCP)
 
             Case CCalculate.ELDETIAManualLowMethod.Method8
                 If g_objData.TeeGender = TeeGender.Male Then
@@ -325,7 +323,7 @@ Public Class CCalculate
                 Else
                     nLowHCP = LowHCPWomen
                 End If
-                sCondLow = String.Format("{0} <= {1}", "CH", nLowHCP)
+                sCondLow = String.Format("{0} <= {1}", CData.DataColumnScoreCH, nLowHCP)
 
             Case CCalculate.ELDETIAManualLowMethod.MethodCustom
                 sCondLow = ELDETIAGetCustomWhereClause(g_objData.GroupA)
@@ -339,20 +337,20 @@ Public Class CCalculate
     End Function
 
     Private Shared Function ELDETIAGetHighMethodRows(ByVal nMethod As ELDETIAManualHighMethod) As DataRow()
-        Dim nHighHCP1 As Integer
-        Dim nHighHCP2 As Integer
+        Dim nHighHCPStart As Integer
+        Dim nHighHCPEnd As Integer
         Dim sCondHigh As String = Nothing
 
         Select Case nMethod
             Case CCalculate.ELDETIAManualHighMethod.Method15
                 If g_objData.TeeGender = TeeGender.Male Then
-                    nHighHCP1 = HighHCPMenStart
-                    nHighHCP2 = HighHCPMenEnd
+                    nHighHCPStart = HighHCPMenStart
+                    nHighHCPEnd = HighHCPMenEnd
                 Else
-                    nHighHCP1 = HighHCPWomenStart
-                    nHighHCP2 = HighHCPWomenEnd
+                    nHighHCPStart = HighHCPWomenStart
+                    nHighHCPEnd = HighHCPWomenEnd
                 End If
-                sCondHigh = String.Format("{0} >= {1} AND {0} <= {2}", "CH", nHighHCP1, nHighHCP2)
+                sCondHigh = String.Format("{0} >= {1} AND {0} <= {2}", CData.DataColumnScoreCH, nHighHCPStart, nHighHCPEnd)
 
             Case CCalculate.ELDETIAManualHighMethod.MethodCustom
                 sCondHigh = ELDETIAGetCustomWhereClause(g_objData.GroupB)
@@ -386,9 +384,7 @@ Public Class CCalculate
     Public Shared Function ELDETIALowCHAverage(ByVal nMethod As ELDETIAManualLowMethod) As Decimal
 
 
-        Dim drLow() As DataRow = CCalculate.ELDETIAGetLowMethodRows(nMethod)
-
-        Return CalculateCHAverage(drLow)
+        Return CalculateCHAverage(CCalculate.ELDETIAGetLowMethodRows(nMethod))
 
 
     End Function
@@ -396,21 +392,19 @@ Public Class CCalculate
     Public Shared Function ELDETIAHighCHAverage(ByVal nMethod As ELDETIAManualHighMethod) As Decimal
 
 
-        Dim drHigh() As DataRow = CCalculate.ELDETIAGetHighMethodRows(nMethod)
-
-        Return CalculateCHAverage(drHigh)
+        Return CalculateCHAverage(CCalculate.ELDETIAGetHighMethodRows(nMethod))
 
     End Function
 
     Private Shared Function CalculateCHAverage(ByVal dr() As DataRow) As Decimal
         ' 999 is the result when no row has a CH.
-        CalculateCHAverage = New Decimal(999)
+        CalculateCHAverage = New Decimal(CData.CHNull)
         If Not dr Is Nothing Then
             Dim nCount As Integer
             Dim nSum As Integer
             For Each drRow As DataRow In dr
-                If Not drRow.IsNull("CH") Then
-                    nSum = nSum + Convert.ToInt32(drRow("CH"))
+                If Not drRow.IsNull(CData.DataColumnScoreCH) Then
+                    nSum = nSum + Convert.ToInt32(drRow(CData.DataColumnScoreCH))
                     nCount = nCount + 1
                 End If
             Next
@@ -428,7 +422,7 @@ Public Class CCalculate
     ''' </summary>
     Private Shared Function CalculateAverage(ByVal drData() As DataRow, ByVal nHole As Integer) As Double
 
-        Dim sHole As String = String.Format("Hole{0}", nHole)
+        Dim sHole As String = String.Format(CData.DataColumnScoreValue, nHole)
 
         If Not drData Is Nothing Then
             Dim nCount As Integer
@@ -467,7 +461,7 @@ Public Class CCalculate
                     .dblB = CalculateAverage(drHigh, iHole + 1)
                     ' The hole where the high group loses the most strokes against the low group
                     ' ranks hardest. For example, averages of 4.2 and 5.9 give 1.7.
-                    .dblDiff = hdDiff(iHole).dblB - hdDiff(iHole).dblA
+                    .dblDiff = .dblB - .dblA
                 End With
             Next
 

@@ -60,14 +60,14 @@ Public Class CContextSensitiveHelp
     Public Sub New()
 
         'All pathed to application startup path
-        Dim szHelpFile As String = ConfigurationSettings.AppSettings("GARMEREX.HandicapAllocation.UI.HelpFile")
-        If szHelpFile Is Nothing OrElse szHelpFile.Length = 0 Then szHelpFile = "HCPAlloc.chm"
+        Dim szHelpFile As String = ConfigurationSettings.AppSettings(gc_szHelpFileKey)
+        If szHelpFile Is Nothing OrElse szHelpFile.Length = 0 Then szHelpFile = gc_szHelpFile
         m_szHelpFile = Path.Combine(Application.StartupPath, szHelpFile)
 
-        Dim szContextFile As String = ConfigurationSettings.AppSettings("GARMEREX.HandicapAllocation.UI.HelpContextSensitiveInfo")
+        Dim szContextFile As String = ConfigurationSettings.AppSettings(gc_szHelpFileContextKey)
         ' The default is HCPAlloc.xml, taken from the fixed name rather than from the
         ' configured help file.
-        If szContextFile Is Nothing OrElse szContextFile.Length = 0 Then szContextFile = String.Format("{0}.xml", Path.GetFileNameWithoutExtension("HCPAlloc.chm"))
+        If szContextFile Is Nothing OrElse szContextFile.Length = 0 Then szContextFile = String.Format("{0}.xml", Path.GetFileNameWithoutExtension(gc_szHelpFile))
         m_szContextFile = Path.Combine(Application.StartupPath, szContextFile)
 
         LoadContextInformation()
@@ -132,7 +132,7 @@ Public Class CContextSensitiveHelp
 
         ' Any value for ShowForm, even an empty one, shows the resolved type name. That name
         ' is the value a context file entry needs.
-        If ConfigurationSettings.AppSettings("ShowForm") Is Nothing = False Then
+        If Not ConfigurationSettings.AppSettings("ShowForm") Is Nothing Then
             MessageBox.Show(szForm)
         End If
 

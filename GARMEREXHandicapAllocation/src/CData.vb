@@ -177,11 +177,11 @@ Friend Class CData
             If Not .Contains(DataColumnScoreExternalID) Then .Add(DataColumnScoreExternalID, GetType(Integer))
             If Not .Contains(DataColumnScoreCH) Then .Add(DataColumnScoreCH, GetType(Integer))
 
-            Dim nJ As Integer
+            Dim nHole As Integer
             Dim szColumn As String
             ' All 18 hole columns are always present, even for a 9-hole course.
-            For nJ = 1 To 18
-                szColumn = String.Format(DataColumnScoreValue, nJ)
+            For nHole = 1 To 18
+                szColumn = String.Format(DataColumnScoreValue, nHole)
                 If Not .Contains(szColumn) Then .Add(szColumn, GetType(Integer))
             Next
         End With
@@ -495,10 +495,10 @@ Friend Class CData
     Public Sub TeeHoleAddOrEdit(ByVal nHole As Integer, ByVal nPar As Integer, ByVal nHCP As Integer, ByVal nYards As Integer)
         If TeeHoles() Is Nothing Then Exit Sub
 
-        Dim fAdd As Boolean = False
+        Dim bAdd As Boolean = False
         Dim dr As DataRow = TeeHoles().Rows.Find(New Object() {nHole})
         If dr Is Nothing Then
-            fAdd = True
+            bAdd = True
             dr = TeeHoles().NewRow()
         End If
 
@@ -507,7 +507,7 @@ Friend Class CData
         dr(DataColumnTeeHoleHCP) = nHCP
         dr(DataColumnTeeHoleYards) = nYards
 
-        If fAdd Then TeeHoles().Rows.Add(dr)
+        If bAdd Then TeeHoles().Rows.Add(dr)
     End Sub
 
     Public Sub TeeHoleClear()
@@ -650,14 +650,13 @@ Friend Class CData
 #Region "Results"
 
     ''' <summary>
-    ''' The filter uses the table-name constants, whose text equals the Results column names
-    ''' GroupA and GroupB. Returns True only when no result row has a value in either group.
+    ''' Returns True only when no result row has a value in either group.
     ''' ResultsAdd leaves both null for values of zero or less.
     ''' </summary>
     Public Function ResultsRegression() As Boolean
         If Results() Is Nothing Then Exit Function
 
-        Dim drs() As DataRow = Results().Select(String.Format("{0} IS NOT NULL OR {1} IS NOT NULL", DataTableGroupA, DataTableGroupB))
+        Dim drs() As DataRow = Results().Select(String.Format("{0} IS NOT NULL OR {1} IS NOT NULL", DataColumnResultsGroupA, DataColumnResultsGroupB))
         If Not drs Is Nothing AndAlso drs.Length <> 0 Then Return False
         Return True
     End Function

@@ -94,7 +94,7 @@ Module modMain
     ''' negative.
     ''' </summary>
     Public Sub SetWaitCursor(ByVal bOn As Boolean)
-        If bOn = True Then
+        If bOn Then
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
             m_nCursorCount = m_nCursorCount + 1
         Else
