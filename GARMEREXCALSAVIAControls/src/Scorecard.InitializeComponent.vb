@@ -178,7 +178,7 @@ Partial Public Class Scorecard
 		Me.pnlGrossFront.Controls.Add(Me.txtGross2)
 		Me.pnlGrossFront.Controls.Add(Me.txtGross1)
 		Me.pnlGrossFront.Controls.Add(Me.lblGrossLabelFront)
-		Me.pnlGrossFront.Location = New System.Drawing.Point(0, mc_nWidthLargeLabel)
+		Me.pnlGrossFront.Location = New System.Drawing.Point(0, 60)
 		Me.pnlGrossFront.Name = "pnlGrossFront"
 		Me.pnlGrossFront.Size = New System.Drawing.Size(356, mc_nHeightNormal)
 		Me.pnlGrossFront.TabIndex = 6
@@ -541,7 +541,7 @@ Partial Public Class Scorecard
 		Me.pnlParFront.Controls.Add(Me.lblPar2)
 		Me.pnlParFront.Controls.Add(Me.lblPar1)
 		Me.pnlParFront.Controls.Add(Me.lblParLabelFront)
-		Me.pnlParFront.Location = New System.Drawing.Point(0, mc_nWidthNormalLabel)
+		Me.pnlParFront.Location = New System.Drawing.Point(0, 40)
 		Me.pnlParFront.Name = "pnlParFront"
 		Me.pnlParFront.Size = New System.Drawing.Size(356, mc_nHeightNormal)
 		Me.pnlParFront.TabIndex = 4
@@ -1332,7 +1332,7 @@ Partial Public Class Scorecard
 		Me.lblHole8.Location = New System.Drawing.Point(236, 0)
 		Me.lblHole8.Name = "lblHole8"
 		Me.lblHole8.Size = New System.Drawing.Size(28, mc_nHeightNormal)
-		Me.lblHole8.TabIndex = mc_nHeightNormal
+		Me.lblHole8.TabIndex = 20
 		Me.lblHole8.Text = "8"
 		Me.lblHole8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
 		'

@@ -220,14 +220,14 @@ Partial Public Class ScorecardData
         m_txtHCP = txtTemp
 
         'Get a list of all our controls for handling below
-        Dim hc As GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList = New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(Me)
+        Dim ctls As GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList = New GARMEREX.Infrastructure.Utilities.Forms.GARMEREXControlList(Me)
 
         'added mouse handlers for every control including this one
         'so mouse events get to this control from child controls
         Dim ctlTemp As System.Windows.Forms.Control
         ' Child controls hand their mouse events on to this control's own handlers, so a host
         ' listening to this control sees clicks and drags made over any box.
-        For Each ctlTemp In hc
+        For Each ctlTemp In ctls
             AddHandler ctlTemp.MouseDown, AddressOf Me.MouseDownHandler
             AddHandler ctlTemp.MouseMove, AddressOf Me.MouseMoveHandler
         Next
@@ -276,12 +276,12 @@ Partial Public Class ScorecardData
 
     Private Sub ParChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Dim nHandSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
+        Dim txtSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
             CType(sender, GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric)
 
         ' Designer names carry the hole number after the six-letter "txtPar" prefix, so "txtPar12"
         ' gives 12; renaming a box breaks this parse. The result is 1-based.
-        Dim szTemp As String = nHandSender.Name.Substring(6)
+        Dim szTemp As String = txtSender.Name.Substring(6)
         Dim nIndex As Int32 = Convert.ToInt32(szTemp)
 
         ' While m_bNoSum is set, a text change neither sums, advances nor raises ParChange.
@@ -289,13 +289,13 @@ Partial Public Class ScorecardData
 
             'Auto advance if data valid
             If Not m_bNoAdvance AndAlso _
-                Not nHandSender.Text Is Nothing AndAlso _
-                nHandSender.Text.Length > 0 Then
-                Dim nPar As Int32 = Convert.ToInt32(nHandSender.Text)
+                Not txtSender.Text Is Nothing AndAlso _
+                txtSender.Text.Length > 0 Then
+                Dim nPar As Int32 = Convert.ToInt32(txtSender.Text)
                 ' Par is a single digit, so one keystroke of 3 to 6 advances. Other digits leave
                 ' focus in the box.
                 If nPar >= 3 AndAlso nPar <= 6 Then
-                    Me.SelectNextControl(nHandSender, True, True, True, False)
+                    Me.SelectNextControl(txtSender, True, True, True, False)
                 End If
             End If
 
@@ -307,11 +307,11 @@ Partial Public Class ScorecardData
     End Sub
 
     Private Sub HCPValidating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        Dim nHandSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
+        Dim txtSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
             CType(sender, GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric)
 
-        If Not nHandSender.Text Is Nothing AndAlso nHandSender.Text.Length > 0 Then
-            Dim nHCP As Int32 = Convert.ToInt32(nHandSender.Text)
+        If Not txtSender.Text Is Nothing AndAlso txtSender.Text.Length > 0 Then
+            Dim nHCP As Int32 = Convert.ToInt32(txtSender.Text)
 
             ' Stroke index must lie between 1 and the hole count, for example 1 to 9 on a 9-hole
             ' card. Cancelling keeps focus in the box until the entry is corrected or emptied. An
@@ -324,26 +324,26 @@ Partial Public Class ScorecardData
     End Sub
 
     Private Sub HCPChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim nHandSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
+        Dim txtSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
             CType(sender, GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric)
 
-        Dim szTemp As String = nHandSender.Name.Substring(6)
+        Dim szTemp As String = txtSender.Name.Substring(6)
         Dim nIndex As Int32 = Convert.ToInt32(szTemp)
 
         If Not m_bNoSum Then
             'Auto advance if data valid
             If Not m_bNoAdvance AndAlso _
-                Not nHandSender.Text Is Nothing AndAlso _
-                nHandSender.Text.Length > 0 Then
+                Not txtSender.Text Is Nothing AndAlso _
+                txtSender.Text.Length > 0 Then
 
-                Dim nHCP As Int32 = Convert.ToInt32(nHandSender.Text)
+                Dim nHCP As Int32 = Convert.ToInt32(txtSender.Text)
                 ' On an 18-hole card a lone "1" does not advance, because it may be the first
                 ' digit of 10 to 18. 2 to 9 advance after one key, and 10 to 18 after two. On a
                 ' 9-hole card any entry advances.
                 If m_nHoles = ScorecardHoles.Holes9 OrElse _
                   (nHCP > 1 AndAlso nHCP <= 18) Then
                     'Auto Advance
-                    Me.SelectNextControl(nHandSender, True, True, True, False)
+                    Me.SelectNextControl(txtSender, True, True, True, False)
                 End If
             End If
 
@@ -352,24 +352,24 @@ Partial Public Class ScorecardData
     End Sub
 
     Private Sub YardsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim nHandSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
+        Dim txtSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
             CType(sender, GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric)
 
-        Dim szTemp As String = nHandSender.Name.Substring(8)
+        Dim szTemp As String = txtSender.Name.Substring(8)
         Dim nIndex As Int32 = Convert.ToInt32(szTemp)
 
         If Not m_bNoSum Then
             'Auto advance if data valid
             If Not m_bNoAdvance AndAlso _
-                Not nHandSender.Text Is Nothing AndAlso _
-                nHandSender.Text.Length > 0 Then
+                Not txtSender.Text Is Nothing AndAlso _
+                txtSender.Text.Length > 0 Then
 
-                Dim nYards As Int32 = Convert.ToInt32(nHandSender.Text)
+                Dim nYards As Int32 = Convert.ToInt32(txtSender.Text)
                 ' Advances only once three digits reach 100, so partial entries such as "1" or
                 ' "15" keep focus.
                 If nYards >= 100 Then
                     'Auto Advance
-                    Me.SelectNextControl(nHandSender, True, True, True, False)
+                    Me.SelectNextControl(txtSender, True, True, True, False)
                 End If
             End If
 
@@ -384,17 +384,17 @@ Partial Public Class ScorecardData
     ''' left with a valid entry. It overwrites any par already typed for that hole.
     ''' </summary>
     Private Sub YardsValidated(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim nHandSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
+        Dim txtSender As GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric = _
             CType(sender, GARMEREX.Infrastructure.Controls.GARMEREXTextboxNumeric)
 
         ' "txtYards" is eight letters, so "txtYards7" gives 7. The 1-based index maps to
         ' m_txtPar(nIndex - 1).
-        Dim szTemp As String = nHandSender.Name.Substring(8)
+        Dim szTemp As String = txtSender.Name.Substring(8)
         Dim nIndex As Int32 = Convert.ToInt32(szTemp)
 
         'When the yardage is validated we will automatically set the par
-        If Not nHandSender.Text Is Nothing AndAlso nHandSender.Text.Length > 0 Then
-            Dim nYards As Int32 = Convert.ToInt32(nHandSender.Text)
+        If Not txtSender.Text Is Nothing AndAlso txtSender.Text.Length > 0 Then
+            Dim nYards As Int32 = Convert.ToInt32(txtSender.Text)
             Dim nPar As Integer
 
             Dim bTempNoAdvance As Boolean = m_bNoAdvance
@@ -553,8 +553,6 @@ Partial Public Class ScorecardData
                 bFull = False
             Else
                 bHasData = True
-                bFull = (bFull = True)
-
             End If
         Next
 
