@@ -157,7 +157,7 @@ Public Class GHPImportTests
         End If
     End Sub
 
-    ' Scores2005RemoveNonMatching: newest first up to the count, whole rounds only for 18 holes, the
+    ' ScoresRemoveNonMatching: newest first up to the count, whole rounds only for 18 holes, the
     ' selected sides for 9 holes where a whole round counts once per selected side. The count and
     ' the scores come from the same rows for every version and selection.
     <Theory>

@@ -299,10 +299,10 @@ Public Class CGHPInterface
 
 #Region "PRIVATE METHODS"
 	''' <summary>
-	''' Trims dtTable in place to the rows whose tee and side match objTeeID. The 2004/2003 tables
+	''' Trims dtTable in place to the rows whose tee and side match objTeesSelected. The 2004/2003 tables
 	''' go through the same filter after Scores2004BuildDataTable.
 	''' </summary>
-	Private Function Scores2005RemoveNonMatching(ByRef dtTable As DataTable, ByVal objTeeID As TeesSelected, ByVal nCountMax As Integer) As Integer
+	Private Function ScoresRemoveNonMatching(ByRef dtTable As DataTable, ByVal objTeesSelected As TeesSelected, ByVal nCountMax As Integer) As Integer
 		Dim nCount As Integer
 		Dim nHolesUsed As CData.HolesUsed = g_objData.Holes
 		' first sort the data table by date played / score id 
@@ -338,8 +338,8 @@ Public Class CGHPInterface
 							' tee matches, so it can add 2. With nCountMax 5 and nCount 4, such a
 							' round brings the count to 6. The returned count can therefore exceed
 							' the number of rows kept.
-							Dim bFront As Boolean = objTeeID.Exists(nTeeID, Scorecard.DisplaySide.Front)
-							Dim bBack As Boolean = objTeeID.Exists(nTeeID, Scorecard.DisplaySide.Back)
+							Dim bFront As Boolean = objTeesSelected.Exists(nTeeID, Scorecard.DisplaySide.Front)
+							Dim bBack As Boolean = objTeesSelected.Exists(nTeeID, Scorecard.DisplaySide.Back)
 
 							If bFront Then
 								nCount += 1
@@ -347,16 +347,16 @@ Public Class CGHPInterface
 							If bBack Then
 								nCount += 1
 							End If
-							bRemove = ((bFront OrElse bBack) = False)
+							bRemove = Not (bFront OrElse bBack)
 						Else
-							bRemove = objTeeID.Exists(nTeeID, nSide) = False
+							bRemove = Not objTeesSelected.Exists(nTeeID, nSide)
 							If Not bRemove Then
 								nCount += 1
 							End If
 						End If
 					Else
 						' In 18-hole mode only whole rounds on a selected tee are kept and counted.
-						bRemove = nSide <> Scorecard.DisplaySide.Side18 OrElse objTeeID.Exists(nTeeID, Scorecard.DisplaySide.Side18) = False
+						bRemove = nSide <> Scorecard.DisplaySide.Side18 OrElse Not objTeesSelected.Exists(nTeeID, Scorecard.DisplaySide.Side18)
 						If Not bRemove Then
 							nCount += 1
 						End If
@@ -395,7 +395,7 @@ Public Class CGHPInterface
 	End Sub
 
 
-	Private Function Scores2004BuildDataTable(ByVal objItem(,) As Object) As DataTable
+	Private Function Scores2004BuildDataTable(ByVal vScores(,) As Object) As DataTable
 		Dim dt As New DataTable("Scores")
 		With dt.Columns
 			For n As Integer = 1 To 18
@@ -409,15 +409,14 @@ Public Class CGHPInterface
 			.Add("TeeID", GetType(Integer))
 		End With
 
-		' objItem is indexed (field, score). The field positions follow EOScoreList: 0 ScoreID, 2
-		' DatePlayed, 5 TeeID, 6-23 holes 1-18, 24 Slope, 25 IndexAtTime.
-		Dim nCount As Integer = objItem.GetUpperBound(1)
-		Dim nFrontHole, nBackHole, nExpected As Integer
+		' vScores is indexed (field, score), the field positions as in EOScoreList.
+		Dim nUpperBound As Integer = vScores.GetUpperBound(1)
+		Dim nFrontHole, nBackHole, nScoreColumn As Integer
 		Dim bFront, bBack As Boolean
 		Dim nSide As Scorecard.DisplaySide
-		For n As Integer = 0 To nCount
-			nFrontHole = Convert.ToInt32(objItem(6, n))
-			nBackHole = Convert.ToInt32(objItem(15, n))
+		For n As Integer = 0 To nUpperBound
+			nFrontHole = Convert.ToInt32(vScores(EOScoreList.Hole1, n))
+			nBackHole = Convert.ToInt32(vScores(EOScoreList.Hole10, n))
 
 			' A side counts as played when its first hole holds a value from 1 to 998. A value of
 			' 0 or 999 and above marks that side as not played.
@@ -447,18 +446,18 @@ Public Class CGHPInterface
 			' Score3. Score1 then always holds the first hole played, which the null check on
 			' Score1 relies on.
 			For nHole As Integer = nFirst To nLast
-				nExpected = nHole
+				nScoreColumn = nHole
 				If nSide = Scorecard.DisplaySide.Back Then
-					nExpected -= 9
+					nScoreColumn -= 9
 				End If
 
-				dr.Item(String.Format("Score{0}", nExpected)) = Convert.ToInt32(objItem(5 + nHole, n))
+				dr.Item(String.Format("Score{0}", nScoreColumn)) = Convert.ToInt32(vScores(EOScoreList.Hole1 + nHole - 1, n))
 			Next
-			dr.Item("TeeID") = Convert.ToInt32(objItem(5, n))
-			dr.Item("ScoreID") = Convert.ToInt32(objItem(0, n))
-			dr.Item("IndexAtTime") = Convert.ToDecimal(objItem(25, n))
-			dr.Item("Slope") = Convert.ToInt32(objItem(24, n))
-			dr.Item("DatePlayed") = Convert.ToDateTime(objItem(2, n))
+			dr.Item("TeeID") = Convert.ToInt32(vScores(EOScoreList.TeeID, n))
+			dr.Item("ScoreID") = Convert.ToInt32(vScores(EOScoreList.ScoreID, n))
+			dr.Item("IndexAtTime") = Convert.ToDecimal(vScores(EOScoreList.IndexAtTime, n))
+			dr.Item("Slope") = Convert.ToInt32(vScores(EOScoreList.Slope, n))
+			dr.Item("DatePlayed") = Convert.ToDateTime(vScores(EOScoreList.DatePlayed, n))
 			dr.Item("Side") = Convert.ToInt32(nSide)
 			dt.Rows.Add(dr)
 		Next
@@ -470,44 +469,44 @@ Public Class CGHPInterface
 #End Region
 
 #Region "PUBLIC METHODS"
-	Public Function GetHBHScoreCount(ByVal objTeeID As TeesSelected, ByVal nGender As EOGender, ByVal dtBegin As Date, ByVal dtEnd As Date) As Integer
+	Public Function GetHBHScoreCount(ByVal objTeesSelected As TeesSelected, ByVal nGender As EOGender, ByVal dtBegin As Date, ByVal dtEnd As Date) As Integer
 
 		Select Case GHPVersion
 			Case GHPType.GHP2005
 				Dim dt As DataTable = GHP.Interfaces.ScoreInformation.ScoreList(m_objGHP2005, 0, 0, dtBegin, dtEnd, New Date, New Date, False, True)
-				Return Me.Scores2005RemoveNonMatching(dt, objTeeID, 0)
+				Return Me.ScoresRemoveNonMatching(dt, objTeesSelected, 0)
 			Case GHPType.GHP2004, GHPType.GHP2003
 				' Counted from the scores GetHBHScores imports, so sides are matched as they are there.
-				Return Me.Scores2005RemoveNonMatching(Me.GetHBHScores(objTeeID, nGender, dtBegin, dtEnd), objTeeID, 0)
+				Return Me.ScoresRemoveNonMatching(Me.GetHBHScores(objTeesSelected, nGender, dtBegin, dtEnd), objTeesSelected, 0)
 			Case Else
 		End Select
 	End Function
-	Public Function GetHBHScoreCount(ByVal objTeeID As TeesSelected, ByVal nGender As EOGender, ByVal nCountMax As Integer) As Integer
+	Public Function GetHBHScoreCount(ByVal objTeesSelected As TeesSelected, ByVal nGender As EOGender, ByVal nCountMax As Integer) As Integer
 		Select Case GHPVersion
 			Case GHPType.GHP2005
 				Dim dt As DataTable = GHP.Interfaces.ScoreInformation.ScoreList(m_objGHP2005, 0, 0, New Date, New Date, New Date, New Date, False, True)
-				Return Me.Scores2005RemoveNonMatching(dt, objTeeID, nCountMax)
+				Return Me.ScoresRemoveNonMatching(dt, objTeesSelected, nCountMax)
 			Case GHPType.GHP2004, GHPType.GHP2003
 				' Counted from the scores GetHBHScores imports, so nCountMax applies as it does there.
-				Return Me.Scores2005RemoveNonMatching(Me.GetHBHScores(objTeeID, nGender, nCountMax), objTeeID, nCountMax)
+				Return Me.ScoresRemoveNonMatching(Me.GetHBHScores(objTeesSelected, nGender, nCountMax), objTeesSelected, nCountMax)
 			Case Else
 		End Select
 	End Function
 
-	Public Function GetHBHScores(ByVal objTeeID As TeesSelected, ByVal nGender As EOGender, ByVal nCountMax As Integer) As DataTable
+	Public Function GetHBHScores(ByVal objTeesSelected As TeesSelected, ByVal nGender As EOGender, ByVal nCountMax As Integer) As DataTable
 
 		Dim dt As DataTable
 		Select Case GHPVersion
 			Case GHPType.GHP2005
 				dt = GHP.Interfaces.ScoreInformation.ScoreList(m_objGHP2005, 0, 0, New Date, New Date, New Date, New Date, False, True)
-				Me.Scores2005RemoveNonMatching(dt, objTeeID, nCountMax)
+				Me.ScoresRemoveNonMatching(dt, objTeesSelected, nCountMax)
 
 			Case GHPType.GHP2004, GHPType.GHP2003
 				Dim vPlayerID() As Integer = {}
-				Dim vScores(,) As Object = m_objEO.EOObjectMethod("GetHBHScoresForPlayers", New Object() {vPlayerID, objTeeID.TeeID, nGender, New Date, New Date, nCountMax})
+				Dim vScores(,) As Object = m_objEO.EOObjectMethod("GetHBHScoresForPlayers", New Object() {vPlayerID, objTeesSelected.TeeID, nGender, New Date, New Date, nCountMax})
 				dt = Scores2004BuildDataTable(vScores)
 				' The count returned here is not used; the trimmed table is what matters.
-				Me.Scores2005RemoveNonMatching(dt, objTeeID, nCountMax)
+				Me.ScoresRemoveNonMatching(dt, objTeesSelected, nCountMax)
 
 			Case Else
 		End Select
@@ -516,17 +515,17 @@ Public Class CGHPInterface
 		Return dt
 	End Function
 
-	Public Function GetHBHScores(ByVal objTeeID As TeesSelected, ByVal nGender As EOGender, ByVal dtBegin As Date, ByVal dtEnd As Date) As DataTable
+	Public Function GetHBHScores(ByVal objTeesSelected As TeesSelected, ByVal nGender As EOGender, ByVal dtBegin As Date, ByVal dtEnd As Date) As DataTable
 		Dim dt As DataTable
 		Select Case GHPVersion
 			Case GHPType.GHP2004, GHPType.GHP2003
 				Dim vPlayerID() As Integer = {}
-				Dim vScores(,) As Object = m_objEO.EOObjectMethod("GetHBHScoresForPlayers", New Object() {vPlayerID, objTeeID.TeeID, nGender, dtBegin, dtEnd, 0})
+				Dim vScores(,) As Object = m_objEO.EOObjectMethod("GetHBHScoresForPlayers", New Object() {vPlayerID, objTeesSelected.TeeID, nGender, dtBegin, dtEnd, 0})
 				dt = Scores2004BuildDataTable(vScores)
-				Me.Scores2005RemoveNonMatching(dt, objTeeID, 0)
+				Me.ScoresRemoveNonMatching(dt, objTeesSelected, 0)
 			Case GHPType.GHP2005
 				dt = GHP.Interfaces.ScoreInformation.ScoreList(m_objGHP2005, 0, 0, dtBegin, dtEnd, New Date, New Date, False, True)
-				Me.Scores2005RemoveNonMatching(dt, objTeeID, 0)
+				Me.ScoresRemoveNonMatching(dt, objTeesSelected, 0)
 			Case Else
 		End Select
 		Me.CalculateCH(dt)

@@ -124,7 +124,7 @@ Public Class CTPPInterface
             If Not objSubKey Is Nothing Then
 
                 'start with the path
-                Dim objObject As Object
+                Dim objEngine As Object
                 ' Convert.ToString turns a missing value into an empty string, which fails the
                 ' length test below.
                 m_szTPP2004Path = Convert.ToString(objSubKey.GetValue(mc_szTPP2004DataPathInstall))
@@ -148,14 +148,14 @@ Public Class CTPPInterface
                         ' Uses the first constructor found and passes True as its only argument.
                         ' If that constructor does not take a single Boolean, Invoke throws and
                         ' the Catch leaves the instance unloaded.
-                        objObject = objConstructors(0).Invoke(New Object() {True})
+                        objEngine = objConstructors(0).Invoke(New Object() {True})
 
                         'check now
-                        m_bLoadedOK = Not (objObject Is Nothing)
+                        m_bLoadedOK = Not (objEngine Is Nothing)
 
                         'save it?
                         If m_bLoadedOK Then
-                            m_objTPP2004Main = objObject
+                            m_objTPP2004Main = objEngine
                         End If
 
                     End If
@@ -217,13 +217,13 @@ Public Class CTPPInterface
         If Not m_bLoadedOK Then Return Nothing
 
         Dim objTournaments As Object = HelperFunctions.CallObjectMethod(m_objTPP2004Main, m_objTPP2004Main.GetType, "Tournaments")
-        Dim lCount As Integer = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournaments, objTournaments.GetType, "Count"))
-        Dim objReturn(lCount - 1) As TournamentList
-        Dim objTournamentList As Object, nIndex As Integer
-        For nIndex = 0 To lCount - 1
-            objTournamentList = HelperFunctions.CallObjectPropertyWithParam(objTournaments, objTournaments.GetType, "Item", nIndex)
-            objReturn(nIndex).ID = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournamentList, objTournamentList.GetType, "TournamentID"))
-            objReturn(nIndex).Name = HelperFunctions.CallObjectProperty(objTournamentList, objTournamentList.GetType, "Name").ToString
+        Dim nCount As Integer = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournaments, objTournaments.GetType, "Count"))
+        Dim objReturn(nCount - 1) As TournamentList
+        Dim objTournament As Object, nIndex As Integer
+        For nIndex = 0 To nCount - 1
+            objTournament = HelperFunctions.CallObjectPropertyWithParam(objTournaments, objTournaments.GetType, "Item", nIndex)
+            objReturn(nIndex).ID = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournament, objTournament.GetType, "TournamentID"))
+            objReturn(nIndex).Name = HelperFunctions.CallObjectProperty(objTournament, objTournament.GetType, "Name").ToString
         Next nIndex
 
         Return objReturn
@@ -250,12 +250,12 @@ Public Class CTPPInterface
             Dim objTournamentCourses As Object = HelperFunctions.CallObjectMethod(objTournament, objTournament.GetType, "Courses")
             If Not objTournamentCourses Is Nothing Then
 
-                Dim lCount As Integer = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournamentCourses, objTournamentCourses.GetType, "Count"))
-                Dim objReturn(lCount - 1) As CourseList
+                Dim nCount As Integer = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournamentCourses, objTournamentCourses.GetType, "Count"))
+                Dim objReturn(nCount - 1) As CourseList
                 Dim objTournamentCourse As Object, objCourse As Object
                 Dim nIndex As Integer
 
-                For nIndex = 0 To lCount - 1
+                For nIndex = 0 To nCount - 1
                     objTournamentCourse = HelperFunctions.CallObjectPropertyWithParam(objTournamentCourses, objTournamentCourses.GetType, "Item", nIndex)
                     objCourse = HelperFunctions.CallObjectProperty(objTournamentCourse, objTournamentCourse.GetType, "CourseObject")
                     ' This is the tournament-course ID, which GetTeeList passes to Find.
@@ -307,31 +307,31 @@ Public Class CTPPInterface
         Dim objCourse As Object = HelperFunctions.CallObjectProperty(objTournamentCourse, objTournamentCourse.GetType, "CourseObject")
 
         'now get the tees
-        Dim objTournamentTees As Object = HelperFunctions.CallObjectMethod(objCourse, objCourse.GetType, "Tees")
-        Dim lCount As Integer = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournamentTees, objTournamentTees.GetType, "Count"))
-        Dim objReturn(lCount - 1) As TeeList
-        Dim objTournamentTee As Object, objHoles As Object, objHole As Object
+        Dim objCourseTees As Object = HelperFunctions.CallObjectMethod(objCourse, objCourse.GetType, "Tees")
+        Dim nCount As Integer = Convert.ToInt32(HelperFunctions.CallObjectProperty(objCourseTees, objCourseTees.GetType, "Count"))
+        Dim objReturn(nCount - 1) As TeeList
+        Dim objCourseTee As Object, objHoles As Object, objHole As Object
         Dim nTeeIndex As Integer, nHoleIndex As Integer, nHoleCount As Integer
         ' TPPSide values by position: 0 is used for the whole round, 1 for the front nine and 2
         ' for the back nine, matching the assignments below.
-        Dim tpSide1 As Object = HelperFunctions.GetEnumValue(AssemblyGeneric, TPP2004Namespace_Root, "TPPSide", 0)
-        Dim tpSide2 As Object = HelperFunctions.GetEnumValue(AssemblyGeneric, TPP2004Namespace_Root, "TPPSide", 1)
-        Dim tpSide3 As Object = HelperFunctions.GetEnumValue(AssemblyGeneric, TPP2004Namespace_Root, "TPPSide", 2)
+        Dim objSideWholeRound As Object = HelperFunctions.GetEnumValue(AssemblyGeneric, TPP2004Namespace_Root, "TPPSide", 0)
+        Dim objSideFront As Object = HelperFunctions.GetEnumValue(AssemblyGeneric, TPP2004Namespace_Root, "TPPSide", 1)
+        Dim objSideBack As Object = HelperFunctions.GetEnumValue(AssemblyGeneric, TPP2004Namespace_Root, "TPPSide", 2)
 
         'get the tees
-        For nTeeIndex = 0 To lCount - 1
-            objTournamentTee = HelperFunctions.CallObjectPropertyWithParam(objTournamentTees, objTournamentTees.GetType, "Item", nTeeIndex)
-            objReturn(nTeeIndex).ID = Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournamentTee, objTournamentTee.GetType, "CourseTeeID"))
-            objReturn(nTeeIndex).Name = HelperFunctions.CallObjectProperty(objTournamentTee, objTournamentTee.GetType, "Name").ToString
+        For nTeeIndex = 0 To nCount - 1
+            objCourseTee = HelperFunctions.CallObjectPropertyWithParam(objCourseTees, objCourseTees.GetType, "Item", nTeeIndex)
+            objReturn(nTeeIndex).ID = Convert.ToInt32(HelperFunctions.CallObjectProperty(objCourseTee, objCourseTee.GetType, "CourseTeeID"))
+            objReturn(nTeeIndex).Name = HelperFunctions.CallObjectProperty(objCourseTee, objCourseTee.GetType, "Name").ToString
             ' The program's gender values start one higher than TeeGender, so 1 maps to TeeGender
             ' value 0.
-            objReturn(nTeeIndex).Gender = CType(Convert.ToInt32(HelperFunctions.CallObjectProperty(objTournamentTee, objTournamentTee.GetType, "Gender")) - 1, TeeGender)
-            objReturn(nTeeIndex).Slope = Convert.ToInt32(HelperFunctions.CallObjectPropertyWithParam(objTournamentTee, objTournamentTee.GetType, "Slope", tpSide1))
-            objReturn(nTeeIndex).Rating = Convert.ToDecimal(HelperFunctions.CallObjectPropertyWithParam(objTournamentTee, objTournamentTee.GetType, "Rating", tpSide1))
-            objReturn(nTeeIndex).SlopeFront9 = Convert.ToInt32(HelperFunctions.CallObjectPropertyWithParam(objTournamentTee, objTournamentTee.GetType, "Slope", tpSide2))
-            objReturn(nTeeIndex).RatingFront9 = Convert.ToDecimal(HelperFunctions.CallObjectPropertyWithParam(objTournamentTee, objTournamentTee.GetType, "Rating", tpSide2))
-            objReturn(nTeeIndex).SlopeBack9 = Convert.ToInt32(HelperFunctions.CallObjectPropertyWithParam(objTournamentTee, objTournamentTee.GetType, "Slope", tpSide3))
-            objReturn(nTeeIndex).RatingBack9 = Convert.ToDecimal(HelperFunctions.CallObjectPropertyWithParam(objTournamentTee, objTournamentTee.GetType, "Rating", tpSide3))
+            objReturn(nTeeIndex).Gender = CType(Convert.ToInt32(HelperFunctions.CallObjectProperty(objCourseTee, objCourseTee.GetType, "Gender")) - 1, TeeGender)
+            objReturn(nTeeIndex).Slope = Convert.ToInt32(HelperFunctions.CallObjectPropertyWithParam(objCourseTee, objCourseTee.GetType, "Slope", objSideWholeRound))
+            objReturn(nTeeIndex).Rating = Convert.ToDecimal(HelperFunctions.CallObjectPropertyWithParam(objCourseTee, objCourseTee.GetType, "Rating", objSideWholeRound))
+            objReturn(nTeeIndex).SlopeFront9 = Convert.ToInt32(HelperFunctions.CallObjectPropertyWithParam(objCourseTee, objCourseTee.GetType, "Slope", objSideFront))
+            objReturn(nTeeIndex).RatingFront9 = Convert.ToDecimal(HelperFunctions.CallObjectPropertyWithParam(objCourseTee, objCourseTee.GetType, "Rating", objSideFront))
+            objReturn(nTeeIndex).SlopeBack9 = Convert.ToInt32(HelperFunctions.CallObjectPropertyWithParam(objCourseTee, objCourseTee.GetType, "Slope", objSideBack))
+            objReturn(nTeeIndex).RatingBack9 = Convert.ToDecimal(HelperFunctions.CallObjectPropertyWithParam(objCourseTee, objCourseTee.GetType, "Rating", objSideBack))
 
             'holes, add to our bucket
             objReturn(nTeeIndex).Yards = New Integer(17) {}
@@ -340,7 +340,7 @@ Public Class CTPPInterface
             ' tee.
             objReturn(nTeeIndex).Par = New Integer(17) {}
             objReturn(nTeeIndex).HDCP = New Integer(17) {}
-            objHoles = HelperFunctions.CallObjectMethod(objTournamentTee, objTournamentTee.GetType, "Holes")
+            objHoles = HelperFunctions.CallObjectMethod(objCourseTee, objCourseTee.GetType, "Holes")
             nHoleCount = Convert.ToInt32(HelperFunctions.CallObjectProperty(objHoles, objHoles.GetType, "Count"))
             For nHoleIndex = 1 To 18
                 ' Find is called with a Short because InvokeMember's default binder only widens
@@ -364,11 +364,11 @@ Public Class CTPPInterface
     ''' Returns Nothing when not loaded or when no tees are selected. Only rounds with a handicap
     ''' index are read.
     ''' </summary>
-    Public Function GetScoresList(ByVal nTournamentID As Integer, ByVal objTeeID As TeesSelected, _
-        Optional ByVal dtBegin As Date = #12:00:00 AM#, Optional ByVal dtEnd As Date = #12:00:00 AM#, _
+    Public Function GetScoresList(ByVal nTournamentID As Integer, ByVal objTeesSelected As TeesSelected, _
+        Optional ByVal dtBegin As Date = DateNull, Optional ByVal dtEnd As Date = DateNull, _
         Optional ByVal nCountMax As Integer = 0) As DataTable
 
-        If Not m_bLoadedOK OrElse objTeeID.Count = 0 Then Return Nothing
+        If Not m_bLoadedOK OrElse objTeesSelected.Count = 0 Then Return Nothing
 
         'build the sql
         Dim sql As New StringBuilder
@@ -389,7 +389,7 @@ Public Class CTPPInterface
                 .AppendFormat("   AND TR.TournamentID = {0} ", nTournamentID)
             End If
             .Append(" AND ")
-            .Append(Me.GetScoresTeeSQL(objTeeID))
+            .Append(Me.GetScoresTeeSQL(objTeesSelected))
             ' Dates are inclusive at both ends. Leaving either at DateNull, the optional default,
             ' skips that bound.
             If dtBegin <> DateNull Then _
@@ -427,18 +427,18 @@ Public Class CTPPInterface
     ''' &lt;&gt; Back) OR (CourseTeeID = 5 AND Side &lt;&gt; Front))" with the sides written as
     ''' their integer values.
     ''' </summary>
-    Private Function GetScoresTeeSQL(ByVal objTeeID As TeesSelected) As String
+    Private Function GetScoresTeeSQL(ByVal objTeesSelected As TeesSelected) As String
 
-        Dim nCOurseHolesUsed As CData.HolesUsed = modMain.g_objData.Holes
+        Dim nHolesUsed As CData.HolesUsed = modMain.g_objData.Holes
         Dim sql As New StringBuilder
         Dim nIndex As Integer
         Dim nSide As Scorecard.DisplaySide
-        If nCOurseHolesUsed = CData.HolesUsed.Holes18 Then
+        If nHolesUsed = CData.HolesUsed.Holes18 Then
 
             'just to get the right tees
-            For nIndex = 0 To objTeeID.Count - 1
+            For nIndex = 0 To objTeesSelected.Count - 1
                 If sql.Length > 0 Then sql.Append(",")
-                sql.Append(objTeeID.TeeID(nIndex))
+                sql.Append(objTeesSelected.TeeID(nIndex))
             Next nIndex
             sql.Insert(0, "CourseTeeID IN (")
             sql.Append(")")
@@ -446,15 +446,15 @@ Public Class CTPPInterface
         Else
 
             'just to get the right tees
-            For nIndex = 0 To objTeeID.Count - 1
+            For nIndex = 0 To objTeesSelected.Count - 1
                 If sql.Length > 0 Then sql.Append(" OR ")
                 sql.Append("(CourseTeeID = ")
-                sql.Append(objTeeID.TeeID(nIndex))
+                sql.Append(objTeesSelected.TeeID(nIndex))
                 sql.Append(" AND Side <> ")
                 ' The side is inverted: choosing Front excludes Back rounds rather than requiring
                 ' Front, so rounds with any other side value still match. Any choice other than
                 ' Front excludes Front.
-                If objTeeID.Side(nIndex) = Scorecard.DisplaySide.Front Then
+                If objTeesSelected.Side(nIndex) = Scorecard.DisplaySide.Front Then
                     nSide = Scorecard.DisplaySide.Back
                 Else
                     nSide = Scorecard.DisplaySide.Front
@@ -475,14 +475,14 @@ Public Class CTPPInterface
     ''' <summary>
     ''' Returns 0 when not loaded or when no tees are selected, since Nothing for an Integer is 0.
     ''' </summary>
-    Public Function GetScoresCount(ByVal nTournamentID As Integer, ByVal objTeeID As TeesSelected, _
-        Optional ByVal dtBegin As Date = #12:00:00 AM#, Optional ByVal dtEnd As Date = #12:00:00 AM#) As Integer
+    Public Function GetScoresCount(ByVal nTournamentID As Integer, ByVal objTeesSelected As TeesSelected, _
+        Optional ByVal dtBegin As Date = DateNull, Optional ByVal dtEnd As Date = DateNull) As Integer
 
         If Not m_bLoadedOK Then Return Nothing
 
         'some help
-        Dim nCOurseHolesUsed As CData.HolesUsed = modMain.g_objData.Holes
-        If objTeeID.Count > 0 Then
+        Dim nHolesUsed As CData.HolesUsed = modMain.g_objData.Holes
+        If objTeesSelected.Count > 0 Then
             Dim sql As New StringBuilder
             With sql
                 .Append("SELECT COUNT(DISTINCT TPR.TournamentPlayerRoundID) ")
@@ -506,9 +506,9 @@ Public Class CTPPInterface
                 .AppendFormat("   AND TPR.DatePlayed <= {0}", ADO.SQLServer.DateLiteral(dtEnd, True, False))
 
                 'tees
-                If nCOurseHolesUsed = CData.HolesUsed.Holes18 Then
+                If nHolesUsed = CData.HolesUsed.Holes18 Then
                     .Append(" AND ")
-                    .Append(Me.GetScoresTeeSQL(objTeeID))
+                    .Append(Me.GetScoresTeeSQL(objTeesSelected))
                 Else
                     ' These {0} and {1} are not filled here. The loop below formats the finished
                     ' query once per selected tee, so count and list apply the same side rule.
@@ -519,13 +519,13 @@ Public Class CTPPInterface
             'now dynamically access the namespace
             Dim objType As Type = AssemblyGeneric.GetType(TPP2004Namespace_TPPDatabase)
             Dim nReturn As Integer = 0
-            If nCOurseHolesUsed = CData.HolesUsed.Holes18 Then
+            If nHolesUsed = CData.HolesUsed.Holes18 Then
                 ' Only whole rounds count, as only they are imported: the rows GetScoresList keeps.
-                nReturn = GetScoresList(nTournamentID, objTeeID, dtBegin, dtEnd).Rows.Count
+                nReturn = GetScoresList(nTournamentID, objTeesSelected, dtBegin, dtEnd).Rows.Count
             Else
                 Dim nIndex As Integer, nSide As Scorecard.DisplaySide
-                For nIndex = 0 To objTeeID.Count - 1
-                    If objTeeID.Side(nIndex) = Scorecard.DisplaySide.Front Then
+                For nIndex = 0 To objTeesSelected.Count - 1
+                    If objTeesSelected.Side(nIndex) = Scorecard.DisplaySide.Front Then
                         nSide = Scorecard.DisplaySide.Back
                     Else
                         nSide = Scorecard.DisplaySide.Front
@@ -533,7 +533,7 @@ Public Class CTPPInterface
                     ' One query runs per selected tee and the counts are added. A tee listed twice
                     ' in the selection is counted twice here, but only once on the 18-hole path.
                     nReturn += Convert.ToInt32(HelperFunctions.CallObjectMethod(Nothing, objType, "ExecuteScalar", _
-                        String.Format(sql.ToString, objTeeID.TeeID(nIndex), Convert.ToInt32(nSide)), 0))
+                        String.Format(sql.ToString, objTeesSelected.TeeID(nIndex), Convert.ToInt32(nSide)), 0))
                 Next nIndex
             End If
             Return nReturn
