@@ -482,7 +482,7 @@ Public Class Scorecard
         ' txtGross18 on the full card and txtGross9 for a single nine. SelectNextControl follows
         ' the designer TabIndex values: score boxes 3-11 inside pnlGrossFront (6), then
         ' pnlGrossBack (7).
-        Case Keys.Enter, Keys.Enter, Keys.Right
+        Case Keys.Enter, Keys.Right
             If m_bEnterAutoAdvance OrElse e.KeyCode = Keys.Right Then
                 Select Case m_nSide
                 Case DisplaySide.Side18

@@ -85,19 +85,19 @@ Public Class frmAddScores
             Dim nHoles As CData.HolesUsed
             Dim nPars(), nYards() As Integer
             Dim dr As DataRow
-            Dim nHole As Integer
+            Dim nIndex As Integer
 
             nHoles = g_objData.Holes
             ' Sized by hole count. Holes with no TeeHoles row, or with null Par or Yards, stay 0.
             ReDim nPars(nHoles - 1)
             ReDim nYards(nHoles - 1)
             For Each dr In g_objData.TeeHoles.Rows
-                nHole = (Convert.ToInt32(dr("Hole")) - 1)
+                nIndex = (Convert.ToInt32(dr(CData.DataColumnTeeHoleHole)) - 1)
                 ' Rows whose Hole number falls outside 1..nHoles are skipped, which keeps the
                 ' array index in range.
-                If (nHole >= 0) AndAlso (nHole < nHoles) Then
-                    If Not dr.IsNull("Par") Then nPars(nHole) = Convert.ToInt32(dr("Par"))
-                    If Not dr.IsNull("Yards") Then nYards(nHole) = Convert.ToInt32(dr("Yards"))
+                If (nIndex >= 0) AndAlso (nIndex < nHoles) Then
+                    If Not dr.IsNull(CData.DataColumnTeeHolePar) Then nPars(nIndex) = Convert.ToInt32(dr(CData.DataColumnTeeHolePar))
+                    If Not dr.IsNull(CData.DataColumnTeeHoleYards) Then nYards(nIndex) = Convert.ToInt32(dr(CData.DataColumnTeeHoleYards))
                 End If
             Next dr
 
@@ -150,7 +150,7 @@ Public Class frmAddScores
             End With
 
             'DataRow
-            With .Cols(1%)
+            With .Cols(CInt(GARMEREXGridColumns.ID))
                 .Visible = False
                 .DataType = GetType(DataRow)
                 .AllowMerging = False
@@ -170,11 +170,11 @@ Public Class frmAddScores
                     .Visible = True
                     .DataType = GetType(Int32)
                     ' Maps Hole1 (index 2) to caption "1" and Hole9 (index 10) to caption "9".
-                    .Caption = ((nCurCol - 2) + 1).ToString
+                    .Caption = ((nCurCol - GARMEREXGridColumns.Hole1) + 1).ToString
                     .TextAlignFixed = TextAlignEnum.CenterCenter
                     .TextAlign = TextAlignEnum.RightCenter
                     If g_objData.Holes = CData.HolesUsed.Holes18 Then
-                        .Width = mc_nCols
+                        .Width = 23
                     Else
                         .Width = 46
                     End If
@@ -188,11 +188,11 @@ Public Class frmAddScores
                         .DataType = GetType(Int32)
                         ' Maps Hole10 (index 12) to caption 12-12+10="10" and Hole18 (index 20) to
                         ' caption "18".
-                        .Caption = ((nCurCol - mc_nCols9) + 10).ToString
+                        .Caption = ((nCurCol - GARMEREXGridColumns.Hole10) + 10).ToString
                         .TextAlignFixed = TextAlignEnum.CenterCenter
                         .TextAlign = TextAlignEnum.RightCenter
                         .AllowMerging = False
-                        .Width = mc_nCols
+                        .Width = 23
                     End With
                 Next nCurCol
             End If
@@ -231,7 +231,7 @@ Public Class frmAddScores
                 colGARMEREX.TextAlign = TextAlignEnum.RightCenter
             Next nCurCol
 
-            GARMEREX.Infrastructure.FlexGrid.Functions.SizeOneColumn(grdScore, 0)
+            GARMEREX.Infrastructure.FlexGrid.Functions.SizeOneColumn(grdScore, GARMEREXGridColumns.CH)
 
         End With
 
@@ -270,10 +270,10 @@ Public Class frmAddScores
         nHoles = g_objData.Holes
         With grdScore.Rows(nPos)
             ' A null CH shows as an empty cell rather than 0.
-            If dr.IsNull("CH") Then
+            If dr.IsNull(CData.DataColumnScoreCH) Then
                 .Item(CInt(GARMEREXGridColumns.CH)) = Nothing
             Else
-                .Item(CInt(GARMEREXGridColumns.CH)) = Convert.ToInt32(dr("CH"))
+                .Item(CInt(GARMEREXGridColumns.CH)) = Convert.ToInt32(dr(CData.DataColumnScoreCH))
             End If
             .Item(CInt(GARMEREXGridColumns.ID)) = dr
 
@@ -282,7 +282,7 @@ Public Class frmAddScores
                 ' Hole columns are not contiguous, because Front sits between Hole9 and Hole10, so
                 ' the column is found by enum name rather than by adding an offset.
                 gcGARMEREX = CType([Enum].Parse(GetType(GARMEREXGridColumns), String.Format("Hole{0}", nHole)), GARMEREXGridColumns)
-                cHole = String.Format("Hole{0}", nHole)
+                cHole = String.Format(CData.DataColumnScoreValue, nHole)
                 If dr.IsNull(cHole) Then
                     bAllBlank = True
                     If nHole <= 9 Then
@@ -381,13 +381,13 @@ Public Class frmAddScores
                 pnlButtons.Enabled = True
             End Try
         Else
-            MessageBox.Show("Please complete the scorecard and try again.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Please complete the scorecard and try again.", gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
     End Function
 
     Private Function PromptChanges() As Boolean
         If m_bChanged Then
-            Select Case MessageBox.Show("Would you like to save your changes?", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            Select Case MessageBox.Show("Would you like to save your changes?", gc_szApplication, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case DialogResult.Yes
                     ' Save returns False when the card is incomplete, so answering Yes on an
                     ' incomplete card cancels the close.
@@ -413,7 +413,7 @@ Public Class frmAddScores
 
         Try
             If grdScore.Row >= grdScore.Rows.Fixed Then
-                If MessageBox.Show("Would you like to delete the selected score?", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                If MessageBox.Show("Would you like to delete the selected score?", gc_szApplication, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     pnlButtons.Enabled = False
                     SetWaitCursor(True)
                     ' Set only once the panel is disabled. Answering No leaves nothing to restore,
@@ -442,7 +442,7 @@ Public Class frmAddScores
         Dim bSuccessful As Boolean
 
         Try
-            If MessageBox.Show("Would you like to delete all the scores?", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show("Would you like to delete all the scores?", gc_szApplication, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 ' Set only once the panel is disabled, so the Finally restores buttons and cursor
                 ' only when they were changed.
                 bSuccessful = True
@@ -467,67 +467,67 @@ Public Class frmAddScores
     End Sub
 
     Private Sub AddScores()
-        Dim nVal As Double
-        Dim cVal As String
+        Dim dblCount As Double
+        Dim szCount As String
         Dim nLoop As Int32
         Dim nLoop2 As Int32
         Dim dr As DataRow
-        Dim nHole As Int32
+        Dim nPar As Int32
         Dim nChange As Int32
         Dim nScores() As Int32
         Dim nStartRow As Int32
-        Dim nCardHI As Int32
+        Dim nCH As Int32
         Dim nHoles As CData.HolesUsed
 
         nHoles = g_objData.Holes
-        cVal = InputBox("Please enter the number of scores you would like to enter.", "GARMEREX Handicap Allocation Utility", "100")
+        szCount = InputBox("Please enter the number of scores you would like to enter.", gc_szApplication, "100")
         ' NumberStyles.Integer rejects decimals and thousands separators. A cancelled InputBox
         ' returns an empty string, which fails to parse, so nothing is generated.
-        If Double.TryParse(cVal, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.CurrentCulture, nVal) Then
+        If Double.TryParse(szCount, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.CurrentCulture, dblCount) Then
             Try
                 SetWaitCursor(True)
                 pnlButtons.Enabled = False
                 ' Zero or negative counts generate nothing.
-                If nVal > 0 Then
+                If dblCount > 0 Then
                     With grdScore
                         .Redraw = False
                         Dim objRnd As New Random()
                         nStartRow = .Rows.Count
                         ' All rows are added up front, and each generated score fills the next one
                         ' from nStartRow.
-                        .Rows.Count += Convert.ToInt32(nVal)
-                        For nLoop = 1 To Convert.ToInt32(nVal)
+                        .Rows.Count += Convert.ToInt32(dblCount)
+                        For nLoop = 1 To Convert.ToInt32(dblCount)
                             'Random Scorecard
 
-                            ReDim nScores(CInt(nHoles - 1))
+                            ReDim nScores(nHoles - 1)
                             For nLoop2 = 0 To nHoles - 1
                                 If (m_nPars Is Nothing) OrElse (m_nPars.Length <= nLoop2) Then
-                                    nHole = 4
+                                    nPar = 4
                                 Else
-                                    nHole = m_nPars(nLoop2)
+                                    nPar = m_nPars(nLoop2)
                                 End If
                                 ' Next(0, 100) gives 0..99, so the odds are 1% par-2, 5% par-1,
                                 ' 49% par, 35% par+1, 9% par+2 and 1% par+3. For a par 4 the
                                 ' scores range from 2 to 7.
                                 nChange = objRnd.Next(0, 100)
                                 If nChange = 0 Then
-                                    nScores(nLoop2) = nHole - 2
+                                    nScores(nLoop2) = nPar - 2
                                 ElseIf nChange < 6 Then
-                                    nScores(nLoop2) = nHole - 1
+                                    nScores(nLoop2) = nPar - 1
                                 ElseIf nChange < 55 Then
-                                    nScores(nLoop2) = nHole
+                                    nScores(nLoop2) = nPar
                                 ElseIf nChange < 90 Then
-                                    nScores(nLoop2) = nHole + 1
+                                    nScores(nLoop2) = nPar + 1
                                 ElseIf nChange < 99 Then
-                                    nScores(nLoop2) = nHole + 2
+                                    nScores(nLoop2) = nPar + 2
                                 Else
-                                    nScores(nLoop2) = nHole + 3
+                                    nScores(nLoop2) = nPar + 3
                                 End If
                             Next nLoop2
 
-                            'Random CardCustomer Info
-                            nCardHI = objRnd.Next(-3, 40)
-                            dr = g_objData.ScoresAddOrEdit(0, nCardHI, nScores)
+                            'Random course handicap
+                            nCH = objRnd.Next(-3, 40)
+                            dr = g_objData.ScoresAddOrEdit(0, nCH, nScores)
                             PopulateGridRow(nStartRow, dr)
                             nStartRow += 1
                         Next nLoop
@@ -559,7 +559,7 @@ Public Class frmAddScores
     Private Sub grdScore_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdScore.Resize
         ' Sizing needs column 0 to exist.
         If grdScore.Cols.Count > 0 Then
-            GARMEREX.Infrastructure.FlexGrid.Functions.SizeOneColumn(grdScore, 0)
+            GARMEREX.Infrastructure.FlexGrid.Functions.SizeOneColumn(grdScore, GARMEREXGridColumns.CH)
         End If
     End Sub
 
@@ -618,7 +618,7 @@ Public Class frmAddScores
         AddScores()
     End Sub
 
-    Private Sub frmMain_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
+    Private Sub frmAddScores_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
         hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
         Application.DoEvents()
     End Sub

@@ -23,11 +23,11 @@ Public Class frmAddTees
 		hlp.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.TableOfContents)
 
 		cboGender.LoadFromEnum(GetType(TeeGender), True)
-		cboGender.Value = CType(g_objData.TeeGender, TeeGender).ToString()
+		cboGender.Value = g_objData.TeeGender.ToString()
 		txtName.Text = g_objData.TeeName
 
 		Dim nHoles As CData.HolesUsed = g_objData.Holes
-		Dim nIndex As Integer
+		Dim nHole As Integer
 
 		If nHoles = CData.HolesUsed.Holes9 Then
 			Me.Width = 508
@@ -43,13 +43,13 @@ Public Class frmAddTees
 
 		If Not g_objData.TeeHoles Is Nothing Then
 			For Each row As DataRow In g_objData.TeeHoles.Rows
-				nIndex = CInt(row("Hole"))
+				nHole = CInt(row(CData.DataColumnTeeHoleHole))
 				' Rows whose hole number falls outside 1 to the hole count are skipped; null
 				' columns leave that hole at 0.
-				If nIndex >= 1 AndAlso nIndex <= nHoles Then
-					If Not row.IsNull("Par") Then nPar(nIndex - 1) = CInt(row("Par"))
-					If Not row.IsNull("Yards") Then nYards(nIndex - 1) = CInt(row("Yards"))
-					If Not row.IsNull("HCP") Then nHCP(nIndex - 1) = CInt(row("HCP"))
+				If nHole >= 1 AndAlso nHole <= nHoles Then
+					If Not row.IsNull(CData.DataColumnTeeHolePar) Then nPar(nHole - 1) = CInt(row(CData.DataColumnTeeHolePar))
+					If Not row.IsNull(CData.DataColumnTeeHoleYards) Then nYards(nHole - 1) = CInt(row(CData.DataColumnTeeHoleYards))
+					If Not row.IsNull(CData.DataColumnTeeHoleHCP) Then nHCP(nHole - 1) = CInt(row(CData.DataColumnTeeHoleHCP))
 				End If
 			Next
 		End If
@@ -142,7 +142,7 @@ Public Class frmAddTees
 
 #Region " Events "
 
-	Private Sub frmMain_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
+	Private Sub frmAddTees_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
 		hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
 		Application.DoEvents()
 	End Sub

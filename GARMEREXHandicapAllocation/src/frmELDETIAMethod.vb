@@ -142,21 +142,21 @@ Public Class frmELDETIAMethod
         Dim nLowCount As Integer
         nLowCount = Convert.ToInt32(lblCountLow.Text)
         If nLowCount = 0 Then
-            MessageBox.Show("Please set up your low handicap group to contain scores.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Please set up your low handicap group to contain scores.", gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         ElseIf nLowCount < 200 Then
             If MessageBox.Show("The ELDETIA Handicap Manual Method recommends at least 200 scores for the low group.  Would you like to continue?", _
-                 "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+                 gc_szApplication, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         End If
 
         Dim nHighCount As Integer
         nHighCount = Convert.ToInt32(lblCountHigh.Text)
         If nHighCount = 0 Then
-            MessageBox.Show("Please set up your mid-high handicap group to contain scores.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Please set up your mid-high handicap group to contain scores.", gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         ElseIf nHighCount < 200 Then
             If MessageBox.Show("The ELDETIA Handicap Manual Method recommends at least 200 scores for the high group.  Would you like to continue?", _
-                 "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+                 gc_szApplication, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         End If
 
         ' DialogResult is set only after the calculation returns, so a failure here leaves the
@@ -168,7 +168,7 @@ Public Class frmELDETIAMethod
 
     End Sub
 
-    Private Sub frmMain_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
+    Private Sub frmELDETIAMethod_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
         hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
         Windows.Forms.Application.DoEvents()
     End Sub

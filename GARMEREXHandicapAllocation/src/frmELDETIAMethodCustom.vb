@@ -198,7 +198,7 @@ Public Class frmELDETIAMethodCustom
             ' block still restores the cursor and buttons.
             If Me.gsCH.Selected.Count = 0 Then
 
-                MessageBox.Show("Please select 1 or more Course Handicaps and try again.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show("Please select 1 or more Course Handicaps and try again.", gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                 Return False
 
@@ -242,7 +242,7 @@ Public Class frmELDETIAMethodCustom
 
     End Function
 
-    Private Sub frmMain_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
+    Private Sub frmELDETIAMethodCustom_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
 
         hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
 

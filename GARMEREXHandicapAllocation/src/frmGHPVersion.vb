@@ -48,7 +48,7 @@ Public Class frmGHPVersion
         Me.DialogResult = DialogResult.OK
     End Sub
 
-    Private Sub frmMain_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
+    Private Sub frmGHPVersion_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
         hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
         Application.DoEvents()
     End Sub

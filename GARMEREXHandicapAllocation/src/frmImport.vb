@@ -346,7 +346,7 @@ Partial Public Class frmImport
     End Sub
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         If grdTee.Rows.Selected.Count = 0 Then
-            MessageBox.Show("Please select 1 or more tees and try again.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Please select 1 or more tees and try again.", gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
 
@@ -402,7 +402,7 @@ Partial Public Class frmImport
         Me.DialogResult = DialogResult.Cancel
     End Sub
 
-    Private Sub frmMain_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
+    Private Sub frmImport_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
         If Not g_objHelp Is Nothing Then hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
         Application.DoEvents()
     End Sub

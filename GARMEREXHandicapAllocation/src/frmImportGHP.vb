@@ -187,7 +187,7 @@ Partial Public Class frmImportGHP
         ' The user is asked only when scores already exist. With none, the import proceeds as if
         ' "No" were chosen.
         If g_objData.ScoresCount() > 0 Then
-            l_dlgResult = MessageBox.Show("Would you like to delete scores previously entered?  If so, click 'Yes'.  If you wish to continue, but wish to keep the scores/tees already entered, click 'No'.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            l_dlgResult = MessageBox.Show("Would you like to delete scores previously entered?  If so, click 'Yes'.  If you wish to continue, but wish to keep the scores/tees already entered, click 'No'.", gc_szApplication, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
         Else
             l_dlgResult = DialogResult.No
         End If

@@ -141,7 +141,7 @@ Public Class frmImportTPP
         Dim objRet As DialogResult
 
         If g_objData.ScoresCount > 0 Then
-            objRet = MessageBox.Show("Would you like to delete scores previously entered?  If so, click 'Yes'.  If you wish to continue, but wish to keep the scores/tees already entered, click 'No'.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            objRet = MessageBox.Show("Would you like to delete scores previously entered?  If so, click 'Yes'.  If you wish to continue, but wish to keep the scores/tees already entered, click 'No'.", gc_szApplication, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
         Else
             objRet = DialogResult.No
         End If

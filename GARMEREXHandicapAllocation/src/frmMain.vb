@@ -27,7 +27,7 @@ Public Class frmMain
         cboHoles.LoadFromEnum(GetType(CData.HolesUsed), True)
 
         Dim szVersion As String
-        szVersion = System.Configuration.ConfigurationSettings.AppSettings("GARMEREX.HandicapAllocation.UI.Version")
+        szVersion = System.Configuration.ConfigurationSettings.AppSettings(gc_szVersionKey)
         If Not GARMEREX.Infrastructure.Utilities.General.StringEmpty(szVersion) Then
             Me.Text = String.Format("GARMEREX Handicap Allocation Utility {0}", szVersion)
         End If
@@ -38,7 +38,7 @@ Public Class frmMain
             txtFile.Text = m_objSettings.DataFile
         Else
             ' With no remembered file, the default file in the application folder is used.
-            txtFile.Text = IO.Path.Combine(g_szAppPath, "HCPAllocationData.hcpalloc")
+            txtFile.Text = IO.Path.Combine(g_szAppPath, gc_szFile)
         End If
 
         LoadDataFile()
@@ -101,12 +101,12 @@ Public Class frmMain
 
     Private Function ImportFromHA2002() As Boolean
         Dim szFile As String
-        Dim bChanged As Boolean
+        Dim bWaitCursor As Boolean
         Dim objDiag As System.Windows.Forms.OpenFileDialog
         Dim szPlayerFinderDB As String
         Dim szConnect As String
         Dim objDT As DataTable
-        Dim objScoresDT As DataTable
+        Dim objGroupDT As DataTable
 
         Try
             ' Entry is blocked during the import. The Finally block re-enables it on every exit,
@@ -120,15 +120,14 @@ Public Class frmMain
                 .CheckPathExists = True
                 .CheckFileExists = True
                 .DefaultExt = "MDB"
-                .FileName = "HA.MDB"
-                .Filter = String.Format("Handicap Allocation 2002.2A Files ({0})|{0}|Microsoft Access Databases (*.mdb)|*.mdb|All Files (*.*)|*.*", "HA.MDB")
+                .FileName = gc_szHA2002File
+                .Filter = String.Format("Handicap Allocation 2002.2A Files ({0})|{0}|Microsoft Access Databases (*.mdb)|*.mdb|All Files (*.*)|*.*", gc_szHA2002File)
                 .FilterIndex = 1
                 .RestoreDirectory = True
                 .Title = "Select Handicap Allocation 2002.2A Data File"
                 Select Case .ShowDialog()
-                    ' 1 and 6 are DialogResult.OK and DialogResult.Yes. On any other result szFile
-                    ' stays empty and nothing is imported.
-                    Case 1, 6 : Application.DoEvents()
+                    ' On any other result szFile stays empty and nothing is imported.
+                    Case DialogResult.OK, DialogResult.Yes : Application.DoEvents()
                         szFile = .FileName
                 End Select
             End With
@@ -138,11 +137,11 @@ Public Class frmMain
                 ' The companion GARMEREX.SDB is looked for beside the chosen data file first and
                 ' in the application folder second. If neither has it, the import stops before
                 ' anything is cleared.
-                szPlayerFinderDB = IO.Path.Combine(IO.Path.GetDirectoryName(szFile), "GARMEREX.SDB")
+                szPlayerFinderDB = IO.Path.Combine(IO.Path.GetDirectoryName(szFile), gc_szSecurityFile)
                 If Not System.IO.File.Exists(szPlayerFinderDB) Then
-                    szPlayerFinderDB = IO.Path.Combine(g_szAppPath, "GARMEREX.SDB")
+                    szPlayerFinderDB = IO.Path.Combine(g_szAppPath, gc_szSecurityFile)
                     If Not System.IO.File.Exists(szPlayerFinderDB) Then
-                        MessageBox.Show(String.Format("{0} could not be found in the directory of the data file or in the application directory.  Please place it in one of those locations and try again.", "GARMEREX.SDB"), "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        MessageBox.Show(String.Format("{0} could not be found in the directory of the data file or in the application directory.  Please place it in one of those locations and try again.", gc_szSecurityFile), gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Return False
                     End If
                 End If
@@ -150,7 +149,7 @@ Public Class frmMain
                 SetWaitCursor(True)
                 ' This records that the wait cursor was turned on, so Finally resets it only in
                 ' that case.
-                bChanged = True
+                bWaitCursor = True
                 szConnect = GARMEREX.Infrastructure.ADO.OLEDB.BuildAccessConnectString(szFile, szPlayerFinderDB, "<user>", "<password>")
 
                 ' Existing data is cleared before any source row is read, so the imported rows
@@ -220,9 +219,9 @@ Public Class frmMain
                         .AppendFormat(" AND [Group] = '{0}'", c)
                     End With
 
-                    objScoresDT = GARMEREX.Infrastructure.ADO.OLEDB.PopulateDataTable(objSQL.ToString(), szConnect)
+                    objGroupDT = GARMEREX.Infrastructure.ADO.OLEDB.PopulateDataTable(objSQL.ToString(), szConnect)
 
-                    For Each r In objScoresDT.Rows
+                    For Each r In objGroupDT.Rows
                         If c = "A"c Then
                             g_objData.GroupAAdd(Convert.ToInt32(r("CH")))
                         Else
@@ -294,7 +293,7 @@ Public Class frmMain
             Me.pnlButtons.Enabled = True
             Me.grpEnter.Enabled = True
             ' The cursor is reset only if it was turned on at the flag set above.
-            If bChanged Then SetWaitCursor(False)
+            If bWaitCursor Then SetWaitCursor(False)
         End Try
     End Function
 #End Region
@@ -326,7 +325,7 @@ Public Class frmMain
             .RestoreDirectory = True
             .Title = "Select Allocation Data File"
             Select Case .ShowDialog()
-                Case 1, 6 : Application.DoEvents()
+                Case DialogResult.OK, DialogResult.Yes : Application.DoEvents()
                     txtFile.Text = .FileName
                     LoadDataFile()
             End Select
@@ -346,7 +345,7 @@ Public Class frmMain
                 SetupDisplay()
             End If
         Else
-            MessageBox.Show("A Connection to the GARMEREX Handicap Program could not be established.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("A Connection to the GARMEREX Handicap Program could not be established.", gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             frm.Close()
             frm.Dispose()
             frm = Nothing
@@ -389,7 +388,7 @@ Public Class frmMain
 
     Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
         Dim bOK As Boolean
-        bOK = (MessageBox.Show("Would you like to clear all of the data?", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.YesNo) = DialogResult.Yes)
+        bOK = (MessageBox.Show("Would you like to clear all of the data?", gc_szApplication, MessageBoxButtons.YesNo) = DialogResult.Yes)
 
         If bOK Then
             g_objData.Clear()
@@ -418,7 +417,7 @@ Public Class frmMain
                 SetupDisplay()
             End If
         Else
-            MessageBox.Show("A Connection to the Tournament Pairing Program could not be established.", "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("A Connection to the Tournament Pairing Program could not be established.", gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             frm.Close()
             frm.Dispose()
             frm = Nothing

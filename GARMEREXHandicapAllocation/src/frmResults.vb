@@ -272,7 +272,7 @@ Public Class frmResults
         SetupApplyCaption()
     End Sub
 
-    Private Sub frmMain_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
+    Private Sub frmResults_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles MyBase.HelpRequested
         hlpevent.Handled = g_objHelp.ShowContextHelp(Me)
         Application.DoEvents()
     End Sub

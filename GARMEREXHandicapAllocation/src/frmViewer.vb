@@ -240,7 +240,7 @@ Public Class frmViewer
                         ' Reached only if the export returned normally. ExportReportToFile does
                         ' not catch exceptions, so a failed export skips this message and the
                         ' exception goes on to the caller.
-                        MessageBox.Show("The report has been exported to: " & szDefaultFile, "GARMEREX Handicap Allocation Utility", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("The report has been exported to: " & szDefaultFile, gc_szApplication, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
                 Case Convert.ToInt32(GARMEREXButtons.Close)
                     ' A caller that opened this form with ShowDialog gets Cancel back.
