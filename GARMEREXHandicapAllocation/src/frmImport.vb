@@ -240,7 +240,7 @@ Partial Public Class frmImport
 
         Get
             Dim rws As RowCollection = grdTee.Rows.Selected
-            Dim nTee As TeesSelected
+            Dim udtTee As TeesSelected
             Dim nCount As Integer
             Dim rw As Row
 
@@ -248,13 +248,13 @@ Partial Public Class frmImport
 
                 For Each rw In rws
                     If rw.Selected Then
-                        nTee.Add(Convert.ToInt32(rw(TeeGridColumns.ID)), CType(CInt(rw(TeeGridColumns.Side)), Scorecard.DisplaySide))
+                        udtTee.Add(Convert.ToInt32(rw(TeeGridColumns.ID)), CType(CInt(rw(TeeGridColumns.Side)), Scorecard.DisplaySide))
                         nCount += 1
                     End If
                 Next
             End If
 
-            Return nTee
+            Return udtTee
         End Get
         Set(ByVal Value As TeesSelected)
             ' Redraw is off so the grid repaints once rather than for each selected row.
@@ -282,8 +282,8 @@ Partial Public Class frmImport
     ''' <summary>
     ''' Pass False to suspend painting before adding many tees and True afterwards.
     ''' </summary>
-    Protected Sub TeesRedraw(ByVal bLock As Boolean)
-        grdTee.Redraw = bLock
+    Protected Sub TeesRedraw(ByVal bRedraw As Boolean)
+        grdTee.Redraw = bRedraw
     End Sub
 
     Protected Sub TeesClear()

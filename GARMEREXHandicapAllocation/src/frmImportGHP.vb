@@ -27,7 +27,7 @@ Partial Public Class frmImportGHP
 
 #Region "Events"
     Protected Overrides Sub CoursesLoad()
-        Dim mobjCourse As GHPInterface.GHPCourseInformation
+        Dim l_objCourse As GHPInterface.GHPCourseInformation
 
         SetupEOConnection()
 
@@ -36,8 +36,8 @@ Partial Public Class frmImportGHP
         If Not m_objGHP Is Nothing AndAlso m_objGHP.LoadedOK Then
             ' CourseList gives Nothing when the handicap program holds no tees; that is an empty list.
             m_objCourses = If(m_objGHP.CourseList(False), New GHPInterface.GHPCourseInformation() {})
-            For Each mobjCourse In m_objCourses
-                CourseAdd(mobjCourse.FullName, mobjCourse.CourseID)
+            For Each l_objCourse In m_objCourses
+                CourseAdd(l_objCourse.FullName, l_objCourse.CourseID)
             Next
 
             ' The first course is preselected when any exist.
@@ -49,11 +49,9 @@ Partial Public Class frmImportGHP
         Dim l_intCourseClubID As Integer
         Dim l_enmGender As TeeGender
         Dim l_enmHolesUsed As CData.HolesUsed
-        Dim mintCourseID As Integer
-        Dim mobjCourse As GHPInterface.GHPCourseInformation
-        Dim mobjTee As GHPInterface.GHPTeeInformation
-        Dim mdecRating As Decimal
-        Dim mintSlope As Integer
+        Dim l_intCourseID As Integer
+        Dim l_objCourse As GHPInterface.GHPCourseInformation
+        Dim l_objTee As GHPInterface.GHPTeeInformation
 
         If Not m_objGHP Is Nothing AndAlso m_objGHP.LoadedOK Then
             '** Turn off redraw - since we are adding a massive # of tees
@@ -64,44 +62,42 @@ Partial Public Class frmImportGHP
 
             l_enmGender = GenderSelected
             l_enmHolesUsed = g_objData.Holes
-            mintCourseID = CourseSelected
+            l_intCourseID = CourseSelected
             '** First, find the course club our course belongs to
-            For Each mobjCourse In m_objCourses
-                If mobjCourse.CourseID = mintCourseID Then
-                    l_intCourseClubID = mobjCourse.CourseClubID
+            For Each l_objCourse In m_objCourses
+                If l_objCourse.CourseID = l_intCourseID Then
+                    l_intCourseClubID = l_objCourse.CourseClubID
                     Exit For
                 End If
             Next
 
-            m_objTees = m_objGHP.TeeList(l_intCourseClubID, mintCourseID, False)
+            m_objTees = m_objGHP.TeeList(l_intCourseClubID, l_intCourseID, False)
 
             If Not m_objTees Is Nothing Then
-                For Each mobjTee In m_objTees
+                For Each l_objTee In m_objTees
                     ' Tees whose gender does not match the selected gender are left out.
-                    If (mobjTee.Gender = GHPInterface.GHPGender.FEMALE AndAlso l_enmGender = TeeGender.Female) OrElse (mobjTee.Gender = GHPInterface.GHPGender.MALE AndAlso l_enmGender = TeeGender.Male) Then
+                    If (l_objTee.Gender = GHPInterface.GHPGender.FEMALE AndAlso l_enmGender = TeeGender.Female) OrElse (l_objTee.Gender = GHPInterface.GHPGender.MALE AndAlso l_enmGender = TeeGender.Male) Then
                         '** Take holes used into account when determining rating/slope/par
-                        If Not mobjTee.Holes Is Nothing AndAlso mobjTee.Holes.Length > 0 Then
+                        If Not l_objTee.Holes Is Nothing AndAlso l_objTee.Holes.Length > 0 Then
                             If l_enmHolesUsed = CData.HolesUsed.Holes18 Then
                                 ' A tee is listed only when its first hole has a par and the
                                 ' wanted rating is positive.
-                                If mobjTee.Holes(0).Par > 0 AndAlso mobjTee.Rating18 > 0 Then
-                                    mdecRating = mobjTee.Rating18
-                                    mintSlope = mobjTee.Slope18
-                                    TeesAdd(mobjTee.TeeID, mobjTee.TeeName, mdecRating, mintSlope, Scorecard.DisplaySide.Side18)
+                                If l_objTee.Holes(0).Par > 0 AndAlso l_objTee.Rating18 > 0 Then
+                                    TeesAdd(l_objTee.TeeID, l_objTee.TeeName, l_objTee.Rating18, l_objTee.Slope18, Scorecard.DisplaySide.Side18)
                                 End If
                             Else
                                 '** 9 holes
                                 '** If a front-9 tee exists, add it
-                                If mobjTee.Holes(0).Par > 0 AndAlso mobjTee.RatingFront9 > 0 Then
+                                If l_objTee.Holes(0).Par > 0 AndAlso l_objTee.RatingFront9 > 0 Then
                                     ' In 9-hole mode one tee can appear twice under the same
                                     ' TeeID. The display side tells the front and back entries
                                     ' apart.
-                                    TeesAdd(mobjTee.TeeID, String.Format("{0} - Front 9", mobjTee.TeeName), mobjTee.RatingFront9, mobjTee.SlopeFront9, Scorecard.DisplaySide.Front)
+                                    TeesAdd(l_objTee.TeeID, String.Format("{0} - Front 9", l_objTee.TeeName), l_objTee.RatingFront9, l_objTee.SlopeFront9, Scorecard.DisplaySide.Front)
                                 End If
 
                                 '** If a back-9 tee exists, add it
-                                If mobjTee.Holes.Length >= 10 AndAlso mobjTee.Holes(9).Par > 0 AndAlso mobjTee.RatingBack9 > 0 Then
-                                    TeesAdd(mobjTee.TeeID, String.Format("{0} - Back 9", mobjTee.TeeName), mobjTee.RatingBack9, mobjTee.SlopeBack9, Scorecard.DisplaySide.Back)
+                                If l_objTee.Holes.Length >= 10 AndAlso l_objTee.Holes(9).Par > 0 AndAlso l_objTee.RatingBack9 > 0 Then
+                                    TeesAdd(l_objTee.TeeID, String.Format("{0} - Back 9", l_objTee.TeeName), l_objTee.RatingBack9, l_objTee.SlopeBack9, Scorecard.DisplaySide.Back)
                                 End If
                             End If
                         End If
@@ -171,11 +167,11 @@ Partial Public Class frmImportGHP
         Dim l_intScoreID As Integer
         Dim l_intTeeID As Integer
         Dim l_listTees As TeesSelected
-        Dim listDisplay As Scorecard.DisplaySide
+        Dim l_enmSide As Scorecard.DisplaySide
         Dim intSlope As Integer
         Dim objTee As GHPInterface.GHPTeeInformation
         Dim strCourseName As String = Nothing
-        Dim l_intScore18() As Integer
+        Dim l_intScore9() As Integer
         Dim l_bHasFrontField As Boolean
         Dim l_bHasBackField As Boolean
         Dim l_bResult As Boolean
@@ -207,7 +203,7 @@ Partial Public Class frmImportGHP
                 '** Find the tee with the greatest slope...
                 Dim hasFront As Boolean
                 Dim hasBack As Boolean
-                Dim hasEither As Boolean
+                Dim has18 As Boolean
                 Dim cur18 As Integer
 
                 ' Keeps the selected tee and side with the strictly highest slope, starting from
@@ -216,24 +212,24 @@ Partial Public Class frmImportGHP
                 For Each tee As GHPInterface.GHPTeeInformation In Me.m_objTees
                     hasFront = l_listTees.Exists(tee.TeeID, Scorecard.DisplaySide.Front)
                     hasBack = l_listTees.Exists(tee.TeeID, Scorecard.DisplaySide.Back)
-                    hasEither = l_listTees.Exists(tee.TeeID, Scorecard.DisplaySide.Side18)
+                    has18 = l_listTees.Exists(tee.TeeID, Scorecard.DisplaySide.Side18)
                     cur18 = 0
 
-                    If (hasEither) AndAlso (intSlope < tee.Slope18) Then
+                    If (has18) AndAlso (intSlope < tee.Slope18) Then
                         objTee = tee
-                        listDisplay = Scorecard.DisplaySide.Side18
+                        l_enmSide = Scorecard.DisplaySide.Side18
                         intSlope = tee.Slope18
                     End If
 
                     If (hasFront) AndAlso (intSlope < tee.SlopeFront9) Then
                         objTee = tee
-                        listDisplay = Scorecard.DisplaySide.Front
+                        l_enmSide = Scorecard.DisplaySide.Front
                         intSlope = tee.SlopeFront9
                     End If
 
                     If (hasBack) AndAlso (intSlope < tee.SlopeBack9) Then
                         objTee = tee
-                        listDisplay = Scorecard.DisplaySide.Back
+                        l_enmSide = Scorecard.DisplaySide.Back
                         intSlope = tee.SlopeBack9
                     End If
                 Next
@@ -252,7 +248,7 @@ Partial Public Class frmImportGHP
                 ' The hole list is cleared first, so only the chosen side's holes remain for the
                 ' tee.
                 For Each objHoleInfo In objTee.Holes
-                    Select Case listDisplay
+                    Select Case l_enmSide
                         Case Scorecard.DisplaySide.Front
                             If objHoleInfo.Hole <= 9 Then
                                 g_objData.TeeHoleAddOrEdit(objHoleInfo.Hole, objHoleInfo.Par, objHoleInfo.HandicapAllocation, objHoleInfo.Length)
@@ -285,7 +281,7 @@ Partial Public Class frmImportGHP
                                 l_intScore(l_intIndex) = Convert.ToInt32(l_dr.Item(l_str))
                             End If
                         Next
-                        If l_dr.IsNull("CH") Then l_intCH = 999 Else l_intCH = Convert.ToInt32(l_dr.Item("CH"))
+                        If l_dr.IsNull("CH") Then l_intCH = CData.CHNull Else l_intCH = Convert.ToInt32(l_dr.Item("CH"))
                         l_intScoreID = Convert.ToInt32(l_dr.Item("ScoreID"))
                         l_intTeeID = Convert.ToInt32(l_dr.Item("TeeID"))
                         ' In 18-hole mode the full round is stored as is, and the row's side is
@@ -294,46 +290,46 @@ Partial Public Class frmImportGHP
                             g_objData.ScoresAddOrEdit(l_intScoreID, l_intCH, l_intScore)
                         Else
                             '** Split into 9's
-                            listDisplay = CType(l_dr.Item("Side"), Scorecard.DisplaySide)
+                            l_enmSide = CType(l_dr.Item("Side"), Scorecard.DisplaySide)
 
-                            ReDim l_intScore18(8)
+                            ReDim l_intScore9(8)
                             '** Since the game format between the HBH DB and GARMEREX are mismatched in the tee info table (one tee record),
                             '** it's possible to have both 9's
-                            If listDisplay = Scorecard.DisplaySide.Side18 Then
+                            If l_enmSide = Scorecard.DisplaySide.Side18 Then
                                 '** Determine if we have the front tee/back tee
                                 l_bHasFrontField = l_listTees.Exists(l_intTeeID, Scorecard.DisplaySide.Front)
                                 l_bHasBackField = l_listTees.Exists(l_intTeeID, Scorecard.DisplaySide.Back)
 
                                 If l_bHasFrontField Then
                                     For l_intIndex = 0 To 8
-                                        l_intScore18(l_intIndex) = l_intScore(l_intIndex)
+                                        l_intScore9(l_intIndex) = l_intScore(l_intIndex)
                                     Next
-                                    g_objData.ScoresAddOrEdit(l_intScoreID, l_intCH, l_intScore18)
+                                    g_objData.ScoresAddOrEdit(l_intScoreID, l_intCH, l_intScore9)
                                 End If
 
                                 If l_bHasBackField Then
                                     For l_intIndex = 0 To 8
-                                        l_intScore18(l_intIndex) = l_intScore(l_intIndex + 9)
+                                        l_intScore9(l_intIndex) = l_intScore(l_intIndex + 9)
                                     Next
 
                                     ' The back half is stored under the negated score ID so that
                                     ' it gets an ID distinct from the front half of the same
                                     ' round, which keeps the positive ID.
-                                    g_objData.ScoresAddOrEdit(-l_intScoreID, l_intCH, l_intScore18)
+                                    g_objData.ScoresAddOrEdit(-l_intScoreID, l_intCH, l_intScore9)
                                 End If
                             Else
-                                l_bResult = l_listTees.Exists(l_intTeeID, listDisplay)
+                                l_bResult = l_listTees.Exists(l_intTeeID, l_enmSide)
                                 If l_bResult Then
                                     ' A nine-hole row is expected to hold its nine scores in
                                     ' Score1 to Score9, whichever side it was played on.
                                     For l_intIndex = 0 To 8
-                                        l_intScore18(l_intIndex) = l_intScore(l_intIndex)
+                                        l_intScore9(l_intIndex) = l_intScore(l_intIndex)
                                     Next
-                                    If listDisplay = Scorecard.DisplaySide.Back Then
+                                    If l_enmSide = Scorecard.DisplaySide.Back Then
                                         '** add as -score ID, since this is a back tee
-                                        g_objData.ScoresAddOrEdit(-l_intScoreID, l_intCH, l_intScore18)
+                                        g_objData.ScoresAddOrEdit(-l_intScoreID, l_intCH, l_intScore9)
                                     Else
-                                        g_objData.ScoresAddOrEdit(l_intScoreID, l_intCH, l_intScore18)
+                                        g_objData.ScoresAddOrEdit(l_intScoreID, l_intCH, l_intScore9)
                                     End If
                                 End If
                             End If

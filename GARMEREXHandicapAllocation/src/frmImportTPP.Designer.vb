@@ -44,7 +44,7 @@ Partial Class frmImportTPP
         Me.ControlBox = False
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmImportGHP"
+        Me.Name = "frmImportTPP"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Import from Tournament Pairing Program"
 

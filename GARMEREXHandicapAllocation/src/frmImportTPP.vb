@@ -1,5 +1,3 @@
-Imports System.Exception
-
 ''' <summary>
 ''' Import form that reads the courses, tees and scores of one tournament through CTPPInterface and
 ''' writes them into g_objData.
@@ -28,7 +26,7 @@ Public Class frmImportTPP
     ''' chosen tournament has a positive ID.
     ''' </summary>
     Protected Overrides Sub CoursesLoad()
-        Me.SetuptppConnection()
+        Me.SetupTPPConnection()
         If Not Me.m_objTPP Is Nothing Then
             If Me.m_objTPP.LoadedOK AndAlso Me.m_objTournament.ID > 0 Then
                 Me.m_objCourses = Me.m_objTPP.GetCourseList(Me.m_objTournament.ID)
@@ -165,11 +163,11 @@ Public Class frmImportTPP
 
                 udtTee = TeeID
 
-                Dim objTees As CTPPInterface.TeeList
+                Dim objTee As CTPPInterface.TeeList
                 Dim objCurTee As CTPPInterface.TeeList
                 Dim intCurSlope As Integer = 0
                 Dim eSide As Scorecard.DisplaySide
-                Dim bolHas9 As Boolean
+                Dim bolHas18 As Boolean
                 Dim bolHasFront9 As Boolean
                 Dim bolHasBack9 As Boolean
                 Dim intSideCount As Integer
@@ -180,34 +178,34 @@ Public Class frmImportTPP
                 ' the rating/slope for each side...garmerex doesn't treat each side as a separate tee...
                 ' so, if both sides of the tees were selected, just pick the side
                 ' with highest slope (garmerex will alter the rating/slope later for 9 hole tees, if necessary))
-                For Each objTees In Me.m_objTees
+                For Each objTee In Me.m_objTees
                     ' Of all selected tee/side pairs, the one with the highest slope wins. The
                     ' comparison is strict and intCurSlope starts at 0, so a tie keeps the earlier
                     ' pair and a slope of 0 is never chosen. For example, a front 9 at 118 and a
                     ' back 9 at 124 gives the back nine with slope 124.
-                    bolHasFront9 = udtTee.Exists(objTees.ID, Scorecard.DisplaySide.Front)
-                    bolHasBack9 = udtTee.Exists(objTees.ID, Scorecard.DisplaySide.Back)
-                    bolHas9 = udtTee.Exists(objTees.ID, Scorecard.DisplaySide.Side18)
+                    bolHasFront9 = udtTee.Exists(objTee.ID, Scorecard.DisplaySide.Front)
+                    bolHasBack9 = udtTee.Exists(objTee.ID, Scorecard.DisplaySide.Back)
+                    bolHas18 = udtTee.Exists(objTee.ID, Scorecard.DisplaySide.Side18)
                     intSideCount = 0
-                    If bolHas9 Then
-                        If intCurSlope < objTees.Slope Then
-                            objCurTee = objTees
+                    If bolHas18 Then
+                        If intCurSlope < objTee.Slope Then
+                            objCurTee = objTee
                             eSide = Scorecard.DisplaySide.Side18
-                            intCurSlope = objTees.Slope
+                            intCurSlope = objTee.Slope
                         End If
                     End If
                     If bolHasFront9 Then
-                        If intCurSlope < objTees.SlopeFront9 Then
-                            objCurTee = objTees
+                        If intCurSlope < objTee.SlopeFront9 Then
+                            objCurTee = objTee
                             eSide = Scorecard.DisplaySide.Front
-                            intCurSlope = objTees.SlopeFront9
+                            intCurSlope = objTee.SlopeFront9
                         End If
                     End If
                     If bolHasBack9 Then
-                        If intCurSlope < objTees.SlopeBack9 Then
-                            objCurTee = objTees
+                        If intCurSlope < objTee.SlopeBack9 Then
+                            objCurTee = objTee
                             eSide = Scorecard.DisplaySide.Back
-                            intCurSlope = objTees.SlopeBack9
+                            intCurSlope = objTee.SlopeBack9
                         End If
                     End If
                 Next
@@ -271,7 +269,7 @@ Public Class frmImportTPP
                                 End If
                             Next
                             If drScore.IsNull("CH") Then
-                                intCH = 999
+                                intCH = CData.CHNull
                             Else
                                 intCH = Convert.ToInt32(drScore.Item("CH"))
                             End If
@@ -347,7 +345,7 @@ Public Class frmImportTPP
     ''' only on OK, and the dialog is closed and disposed either way. DoEvents processes pending
     ''' messages before loading continues.
     ''' </summary>
-    Private Sub SetuptppConnection()
+    Private Sub SetupTPPConnection()
         If Not Me.m_objTPP Is Nothing Then Me.m_objTPP.Dispose()
         Me.m_objTPP = New CTPPInterface
         Dim blnOK As Boolean
@@ -364,7 +362,7 @@ Public Class frmImportTPP
     ''' <summary>
     ''' Disposes the interface when the form closes and clears the reference.
     ''' </summary>
-    Private Sub frmImportGHP_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmImportTPP_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If Not Me.m_objTPP Is Nothing Then
             Me.m_objTPP.Dispose()
         End If
