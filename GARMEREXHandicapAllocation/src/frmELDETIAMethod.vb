@@ -56,8 +56,8 @@ Public Class frmELDETIAMethod
         Dim nCHAvg As Decimal
         nCHAvg = CCalculate.ELDETIALowCHAverage(GetLowMethod)
         ' An average of 999 or more is shown as "NH" instead of a number.
-        If nCHAvg >= 999 Then
-            lblCHLow.Text = "NH"
+        If nCHAvg >= CData.CHNull Then
+            lblCHLow.Text = CData.CHNullDisplay
         Else
             ' The second format section shows negative averages with a plus sign, so -2.3 displays
             ' as "+2.3"; zero displays as "0.0".
@@ -70,8 +70,8 @@ Public Class frmELDETIAMethod
         lblCountHigh.Text = CCalculate.ELDETIAHighCount(GetHighMethod).ToString
         Dim nCHAvg As Decimal
         nCHAvg = CCalculate.ELDETIAHighCHAverage(GetHighMethod)
-        If nCHAvg >= 999 Then
-            lblCHHigh.Text = "NH"
+        If nCHAvg >= CData.CHNull Then
+            lblCHHigh.Text = CData.CHNullDisplay
         Else
             lblCHHigh.Text = nCHAvg.ToString("0.0;+0.0;0.0")
         End If

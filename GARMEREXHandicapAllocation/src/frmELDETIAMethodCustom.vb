@@ -94,57 +94,57 @@ Public Class frmELDETIAMethodCustom
 
             If a_Scores IsNot Nothing Then
 
-                Dim tblGroupA As DataTable
-                Dim tblGroupB As DataTable
+                Dim tblThisGroup As DataTable
+                Dim tblOtherGroup As DataTable
 
-                ' Swap the tables so tblGroupA always means this dialog's group and tblGroupB the
-                ' other one, whichever group was passed in.
+                ' Swap the tables so tblThisGroup always means this dialog's group and tblOtherGroup
+                ' the other one, whichever group was passed in.
                 If m_nGroup = Group.A Then
-                    tblGroupA = g_objData.GroupA
-                    tblGroupB = g_objData.GroupB
+                    tblThisGroup = g_objData.GroupA
+                    tblOtherGroup = g_objData.GroupB
                 Else
-                    tblGroupA = g_objData.GroupB
-                    tblGroupB = g_objData.GroupA
+                    tblThisGroup = g_objData.GroupB
+                    tblOtherGroup = g_objData.GroupA
                 End If
 
-                Dim nAILoop As Integer
-                Dim nARLoop As Integer
+                Dim nAvailable As Integer
+                Dim nSelected As Integer
 
-                Dim aAIItems(,) As Object
-                Dim aARItems(,) As Object
+                Dim aAvailableItems(,) As Object
+                Dim aSelectedItems(,) As Object
 
-                Dim rowGroupA As DataRow
-                Dim rowGroupB As DataRow
+                Dim rowThisGroup As DataRow
+                Dim rowOtherGroup As DataRow
 
                 For Each score As CData.ScoresCH In a_Scores
 
                     Dim a_ListKey(0) As Object
                     a_ListKey(0) = score.CH
 
-                    rowGroupA = tblGroupA.Rows.Find(a_ListKey)
-                    rowGroupB = tblGroupB.Rows.Find(a_ListKey)
+                    rowThisGroup = tblThisGroup.Rows.Find(a_ListKey)
+                    rowOtherGroup = tblOtherGroup.Rows.Find(a_ListKey)
 
                     ' A value already in this group starts as selected. A value in neither group
                     ' is offered as available. A value in the other group is left out of the grid.
-                    If rowGroupA Is Nothing Then
+                    If rowThisGroup Is Nothing Then
 
-                        If rowGroupB Is Nothing Then
+                        If rowOtherGroup Is Nothing Then
                             ' ReDim Preserve can only grow the last dimension, so the arrays are
                             ' laid out as (column, row).
-                            ReDim Preserve aAIItems(mc_nCols - 1, nAILoop)
-                            aAIItems(GARMEREXGridColumns.CHRaw, nAILoop) = score.CH
-                            aAIItems(GARMEREXGridColumns.CH, nAILoop) = General.CourseHandicapFormat(score.CH)
-                            aAIItems(GARMEREXGridColumns.Count, nAILoop) = score.Count
-                            nAILoop = nAILoop + 1
+                            ReDim Preserve aAvailableItems(mc_nCols - 1, nAvailable)
+                            aAvailableItems(GARMEREXGridColumns.CHRaw, nAvailable) = score.CH
+                            aAvailableItems(GARMEREXGridColumns.CH, nAvailable) = General.CourseHandicapFormat(score.CH)
+                            aAvailableItems(GARMEREXGridColumns.Count, nAvailable) = score.Count
+                            nAvailable = nAvailable + 1
                         End If
 
                     Else
 
-                        ReDim Preserve aARItems(mc_nCols - 1, nARLoop)
-                        aARItems(GARMEREXGridColumns.CHRaw, nARLoop) = score.CH
-                        aARItems(GARMEREXGridColumns.CH, nARLoop) = General.CourseHandicapFormat(score.CH)
-                        aARItems(GARMEREXGridColumns.Count, nARLoop) = score.Count
-                        nARLoop = nARLoop + 1
+                        ReDim Preserve aSelectedItems(mc_nCols - 1, nSelected)
+                        aSelectedItems(GARMEREXGridColumns.CHRaw, nSelected) = score.CH
+                        aSelectedItems(GARMEREXGridColumns.CH, nSelected) = General.CourseHandicapFormat(score.CH)
+                        aSelectedItems(GARMEREXGridColumns.Count, nSelected) = score.Count
+                        nSelected = nSelected + 1
 
                     End If
 
@@ -152,12 +152,12 @@ Public Class frmELDETIAMethodCustom
 
                 ' The arrays stay Nothing when no value fell into them, so they are only added
                 ' when at least one row was built.
-                If nAILoop > 0 Then
-                    .Available.Add(aAIItems, False)
+                If nAvailable > 0 Then
+                    .Available.Add(aAvailableItems, False)
                 End If
 
-                If nARLoop > 0 Then
-                    .Selected.Add(aARItems, False)
+                If nSelected > 0 Then
+                    .Selected.Add(aSelectedItems, False)
                 End If
 
             End If

@@ -7,8 +7,7 @@ Imports C1.Win.C1FlexGrid
 
 Public Class frmResults
     ''' <summary>
-    ''' Each value is a grid column index. Hole is 0, the fixed column written by index in
-    ''' PopulateGrid.
+    ''' Each value is a grid column index. Hole is 0, the fixed column.
     ''' </summary>
     Private Enum GARMEREXGridColumns
         Hole                'hole number
@@ -96,7 +95,7 @@ Public Class frmResults
             Dim grd As C1FlexGrid
             Dim nRow As Integer
             For Each rowDT As DataRow In dt.Rows
-                Dim nHole As Integer = System.Convert.ToInt32(rowDT("Hole"))
+                Dim nHole As Integer = System.Convert.ToInt32(rowDT(CData.DataColumnResultsHole))
                 ' In the 9-hole layout only the front grid is shown, so all holes are expected to
                 ' be 9 or less.
                 If nHole <= 9 Then
@@ -115,28 +114,28 @@ Public Class frmResults
                 End If
 
                 With grd.Rows(nRow)
-                    .Item(0) = nHole     'hole
+                    .Item(GARMEREXGridColumns.Hole) = nHole
                     ' Group averages may be null, as in a regression. The cell is then left as it
                     ' was.
-                    If Not rowDT.IsNull("GroupA") Then
-                        .Item(GARMEREXGridColumns.A) = System.Convert.ToDouble(rowDT("GroupA"))
+                    If Not rowDT.IsNull(CData.DataColumnResultsGroupA) Then
+                        .Item(GARMEREXGridColumns.A) = System.Convert.ToDouble(rowDT(CData.DataColumnResultsGroupA))
                     End If
-                    If Not rowDT.IsNull("GroupB") Then
-                        .Item(GARMEREXGridColumns.B) = System.Convert.ToDouble(rowDT("GroupB"))
+                    If Not rowDT.IsNull(CData.DataColumnResultsGroupB) Then
+                        .Item(GARMEREXGridColumns.B) = System.Convert.ToDouble(rowDT(CData.DataColumnResultsGroupB))
                     End If
                     ' Value, Rank, n17b11 and n17b12 are not checked for null, so every row must
                     ' carry them. Converting a DBNull here throws.
-                    .Item(GARMEREXGridColumns.Diff) = System.Convert.ToDouble(rowDT("Value"))
-                    .Item(GARMEREXGridColumns.Rank) = System.Convert.ToInt32((rowDT("Rank")))
-                    Dim nN17b11 As Integer = System.Convert.ToInt32((rowDT("n17b11")))
+                    .Item(GARMEREXGridColumns.Diff) = System.Convert.ToDouble(rowDT(CData.DataColumnResultsValue))
+                    .Item(GARMEREXGridColumns.Rank) = System.Convert.ToInt32(rowDT(CData.DataColumnResultsRank))
+                    Dim n17b11 As Integer = System.Convert.ToInt32(rowDT(CData.DataColumnResults17b11))
                     ' Only hole 1 sets the flag: an odd 17-1b(i) value there means the odd strokes
                     ' are on the front nine. If no hole 1 row comes back, the flag keeps its
                     ' previous value.
                     If nHole = 1 Then
-                        m_bOddFront = (nN17b11 Mod 2) = 1
+                        m_bOddFront = (n17b11 Mod 2) = 1
                     End If
-                    .Item(GARMEREXGridColumns.HDCP) = nN17b11
-                    .Item(GARMEREXGridColumns.HDCP17bII) = System.Convert.ToInt32((rowDT("n17b12")))
+                    .Item(GARMEREXGridColumns.HDCP) = n17b11
+                    .Item(GARMEREXGridColumns.HDCP17bII) = System.Convert.ToInt32(rowDT(CData.DataColumnResults17b12))
                 End With
             Next
         End If
@@ -297,14 +296,14 @@ Public Class frmResults
         If m_nHoles = CData.HolesUsed.Holes9 Then
             ' This is how much the label grows, plus 4. With the designer height of 32 it is 48 -
             ' 32 + 4 = 20. It must be read before the label height changes.
-            Dim nLabelTop As Integer = 48 - lblMessage.Height + 4
+            Dim nHeightChange As Integer = 48 - lblMessage.Height + 4
             Dim nOldHeight As Integer = Me.Height
             lblMessage.Height = 48
             grdFront.Top = lblMessage.Top + lblMessage.Height
             ' The width is the grid plus an equal margin on each side, plus the window frame. With
             ' the designer values this is 4 * 2 + 292 = 300 plus the frame.
             Me.Width = grdFront.Left * 2 + grdFront.Width + (Me.Width - Me.ClientSize.Width)
-            Me.Height = Me.Height + nLabelTop       'shift the bottom line that amount
+            Me.Height = Me.Height + nHeightChange       'shift the bottom line that amount
             Me.CenterToScreen()
         End If
     End Sub

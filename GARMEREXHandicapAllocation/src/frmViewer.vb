@@ -159,7 +159,7 @@ Public Class frmViewer
         objToolList = Nothing
 
         ' If instructed, run the report's code immediately
-        If m_bRunReport = True Then
+        If m_bRunReport Then
             ' Runs only after the toolbar is rebuilt, into the document already bound to the
             ' viewer.
             m_objReport.Run(True)
@@ -168,7 +168,7 @@ Public Class frmViewer
 
     Private Sub arViewer_ToolClick(ByVal sender As Object, ByVal e As DataDynamics.ActiveReports.Toolbar.ToolClickEventArgs) Handles arViewer.ToolClick
         Dim szDefaultFile As String
-        Dim szFilters As StringBuilder
+        Dim sbFilters As StringBuilder
         Dim objChar As Char
 
         With dlgSave
@@ -200,22 +200,22 @@ Public Class frmViewer
                     .FileName = szDefaultFile
 
                     ' Create file filters
-                    szFilters = New StringBuilder
+                    sbFilters = New StringBuilder
 
                     ' Keep these entries in the same order as GARMEREXExportFormats. Adding,
                     ' removing or reordering a filter here without doing the same there exports
                     ' the wrong format.
-                    szFilters.Append("HTML Files (*.html; *.htm)|*.html;*.htm|")
-                    szFilters.Append("Adobe Acrobat Files (*.pdf)|*.pdf|")
-                    szFilters.Append("Microsoft Excel Files (*.xls)|*.xls|")
-                    szFilters.Append("Rich Text Format Files (*.rtf)|*.rtf|")
-                    szFilters.Append("Microsoft Word Files (*.doc)|*.doc|")
-                    szFilters.Append("Text Files (*.txt)|*.txt|")
-                    szFilters.Append("Comma Delimited Files (*.csv)|*.csv|")
-                    szFilters.Append("TIFF Files (*.tiff)|*.tiff")
+                    sbFilters.Append("HTML Files (*.html; *.htm)|*.html;*.htm|")
+                    sbFilters.Append("Adobe Acrobat Files (*.pdf)|*.pdf|")
+                    sbFilters.Append("Microsoft Excel Files (*.xls)|*.xls|")
+                    sbFilters.Append("Rich Text Format Files (*.rtf)|*.rtf|")
+                    sbFilters.Append("Microsoft Word Files (*.doc)|*.doc|")
+                    sbFilters.Append("Text Files (*.txt)|*.txt|")
+                    sbFilters.Append("Comma Delimited Files (*.csv)|*.csv|")
+                    sbFilters.Append("TIFF Files (*.tiff)|*.tiff")
 
                     ' Set the file filters
-                    .Filter = szFilters.ToString()
+                    .Filter = sbFilters.ToString()
 
                     ' Set the applicable filter
                     .FilterIndex = Convert.ToInt32(GARMEREXExportFormats.HTML)

@@ -39,7 +39,7 @@ Public Class rptHA
     Private txtGroupBLabel As DataDynamics.ActiveReports.TextBox
     Private txtRankLabel As DataDynamics.ActiveReports.TextBox
     Private txtDiffLabel As DataDynamics.ActiveReports.TextBox
-    Private txt171biLabel As DataDynamics.ActiveReports.TextBox
+    Private txt17biLabel As DataDynamics.ActiveReports.TextBox
     Private txt17biiLabel As DataDynamics.ActiveReports.TextBox
     Private linSep As DataDynamics.ActiveReports.Line
     Private txtHole As DataDynamics.ActiveReports.TextBox
@@ -79,7 +79,7 @@ Public Class rptHA
         txtGroupBLabel = CType(ghCourse.Controls(7), TextBox)
         txtRankLabel = CType(ghCourse.Controls(8), TextBox)
         txtDiffLabel = CType(ghCourse.Controls(9), TextBox)
-        txt171biLabel = CType(ghCourse.Controls(10), TextBox)
+        txt17biLabel = CType(ghCourse.Controls(10), TextBox)
         txt17biiLabel = CType(ghCourse.Controls(11), TextBox)
         linSep = CType(ghCourse.Controls(12), Line)
 
@@ -102,7 +102,7 @@ Public Class rptHA
 
     Private Const mc_szFieldHole As String = "Hole"
     Private Const mc_szFieldPar As String = "Par"
-    Private Const mc_szFieldYards As String = "Length"
+    Private Const mc_szFieldLength As String = "Length"
     Private Const mc_szFieldOldHDCP As String = "OldHDCP"
     Private Const mc_szFieldCourse As String = "CourseName"
     Private Const mc_szFieldGender As String = "Gender"
@@ -122,7 +122,7 @@ Public Class rptHA
     Private Sub rptHA_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
         Fields.Add(mc_szFieldHole)
         Fields.Add(mc_szFieldPar)
-        Fields.Add(mc_szFieldYards)
+        Fields.Add(mc_szFieldLength)
         Fields.Add(mc_szFieldOldHDCP)
         Fields.Add(mc_szFieldCourse)
         Fields.Add(mc_szFieldGender)
@@ -166,15 +166,15 @@ Public Class rptHA
         Else
             Fields(mc_szFieldPar).Value = drHole(mc_szFieldPar)
         End If
-        If drHole Is Nothing OrElse drHole.IsNull("Yards") Then
-            Fields(mc_szFieldYards).Value = Nothing
+        If drHole Is Nothing OrElse drHole.IsNull(CData.DataColumnTeeHoleYards) Then
+            Fields(mc_szFieldLength).Value = Nothing
         Else
-            Fields(mc_szFieldYards).Value = drHole("Yards")
+            Fields(mc_szFieldLength).Value = drHole(CData.DataColumnTeeHoleYards)
         End If
-        If drHole Is Nothing OrElse drHole.IsNull("HCP") Then
+        If drHole Is Nothing OrElse drHole.IsNull(CData.DataColumnTeeHoleHCP) Then
             Fields(mc_szFieldOldHDCP).Value = Nothing
         Else
-            Fields(mc_szFieldOldHDCP).Value = drHole("HCP")
+            Fields(mc_szFieldOldHDCP).Value = drHole(CData.DataColumnTeeHoleHCP)
         End If
 
         Fields(mc_szFieldCourse).Value = g_objData.TeeName
@@ -203,11 +203,11 @@ Public Class rptHA
         End If
         ' Value, Rank, n17b11 and n17b12 must be non-null, since converting DBNull throws. For
         ' example, a Value of 3.456 prints as "3.46".
-        Fields(mc_szFieldDiff).Value = Convert.ToDouble(drResult("Value")).ToString("0.00")
+        Fields(mc_szFieldDiff).Value = Convert.ToDouble(drResult(CData.DataColumnResultsValue)).ToString("0.00")
 
         Fields(mc_szFieldRank).Value = Convert.ToInt32(drResult(mc_szFieldRank))
-        Fields(mc_szFieldHDCP).Value = Convert.ToInt32(drResult("n17b11"))
-        Fields(mc_szField17b2).Value = Convert.ToInt32(drResult("n17b12"))
+        Fields(mc_szFieldHDCP).Value = Convert.ToInt32(drResult(CData.DataColumnResults17b11))
+        Fields(mc_szField17b2).Value = Convert.ToInt32(drResult(CData.DataColumnResults17b12))
 
         m_nPos = m_nPos + 1
 

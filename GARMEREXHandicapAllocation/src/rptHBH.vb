@@ -200,28 +200,28 @@ Public Class rptHBH
 
         ' A null handicap prints "NH" rather than a number.
         If (objRow.IsNull(mc_szFieldCH)) Then
-            Fields(mc_szFieldCH).Value = "NH"
+            Fields(mc_szFieldCH).Value = CData.CHNullDisplay
         Else
             Fields(mc_szFieldCH).Value = Infrastructure.Utilities.General.CourseHandicapFormat(Convert.ToInt32(objRow.Item(mc_szFieldCH)))
         End If
-        Dim bIsBkNine As Boolean
-        Dim bIsBkNineEmpty As Boolean
+        Dim bInIncomplete As Boolean
+        Dim bOutIncomplete As Boolean
         Dim nTotalIn As Integer
         Dim nTotalOut As Integer
         For i As Integer = 1 To m_nHoles
-            Dim sz As String = String.Format("Hole{0}", i)
+            Dim szColumn As String = String.Format(CData.DataColumnScoreValue, i)
             ' A missing hole prints "X" and marks its nine as incomplete, so that nine's subtotal
             ' is left blank.
-            If (objRow.IsNull(sz)) Then
+            If (objRow.IsNull(szColumn)) Then
                 Fields(i.ToString).Value = "X"
                 If (i <= 9) Then
-                    bIsBkNineEmpty = True
+                    bOutIncomplete = True
                 Else
-                    bIsBkNine = True
+                    bInIncomplete = True
                 End If
             Else
                 ' The value is read from column "Hole{i}"; a non-numeric value throws here.
-                Dim nVal As Integer = Convert.ToInt32(objRow.Item(sz))
+                Dim nVal As Integer = Convert.ToInt32(objRow.Item(szColumn))
                 Fields(i.ToString).Value = nVal
                 If (i <= 9) Then
                     nTotalOut += nVal
@@ -233,19 +233,19 @@ Public Class rptHBH
 
         ' A nine's subtotal is shown only when every hole in it has a score. With holes 1–9 all 4
         ' and hole 12 missing, Out is 36 while In and Total are blank.
-        If (bIsBkNineEmpty) Then
+        If (bOutIncomplete) Then
             Fields(mc_szFieldOut).Value = Nothing
         Else
             Fields(mc_szFieldOut).Value = nTotalOut
         End If
-        If (bIsBkNine) Then
+        If (bInIncomplete) Then
             Fields(mc_szFieldIn).Value = Nothing
         Else
             Fields(mc_szFieldIn).Value = nTotalIn
         End If
         ' The total needs both nines complete; a nine-hole round has no back-nine holes, so its
         ' total equals Out.
-        If (bIsBkNineEmpty Or bIsBkNine) Then
+        If (bOutIncomplete Or bInIncomplete) Then
             Fields(mc_szFieldTotal).Value = Nothing
         Else
             Fields(mc_szFieldTotal).Value = nTotalOut + nTotalIn
